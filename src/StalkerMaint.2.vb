@@ -1,0 +1,291 @@
+Option Compare Text
+
+Partial Public Class StalkerMaint
+    Inherits System.Windows.Forms.Form
+
+    'Fix for win 7's non resizing form in displaying treeview nodes
+
+    'These next lines allow us to retreive the operating system. Minimum advise using:
+    'Microsoft Server 2003, and XP as Operating Systems.
+    ''' <summary>
+    ''' These are Shared so other forms can read them through the class name. Only one copy exists,
+    ''' whichever window sets them.
+    ''' </summary>
+    Public Shared bFoundCoP As Boolean = False
+    Public Shared bFoundSoC As Boolean = False
+    Public Shared bFoundCS As Boolean = False
+    Public Shared bUseCoP As Boolean = False
+    Public Shared bUseSoC As Boolean = False
+    Public Shared bUseCS As Boolean = False
+    Public Shared sSaveFilesPath As String = ""
+    Public Shared sSaveFilesPathCS As String = ""
+    Public Shared sSaveFilesPathSOC As String = ""
+
+    Private Sub StalkerMaint_Load(ByVal sender As Object, _
+      ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ' Shows and repaints the form before the version lookup, registry search and file loads,
+        ' so the window appears before that work finishes.
+        Show()
+        Refresh()
+        ' Snaps the height to a whole number of rows plus 5 pixels, so no half-row is cut off at
+        ' the bottom. For example, with Height 203 and ItemHeight 16, 203 \ 16 = 12, and 12 * 16 +
+        ' 5 = 197.
+        tvLeft.Height = (tvLeft.Height \ tvLeft.ItemHeight) * tvLeft.ItemHeight + 5
+        tvRight.Height = (tvRight.Height \ tvRight.ItemHeight) * tvRight.ItemHeight + 5
+        OS.Text = GetOSInfo()
+        Names.Text = GetUserInfo()
+        Warning.Text = "Note: no edit validations are used. So be carefull."
+        Errors.Text = ""
+        ' AutoOpen only loads games whose bFound flag is set, and builds its paths from the found
+        ' labels and save-path fields, so it has to run after RegistryEntriesFind.
+        RegistryEntriesFind()
+        AutoOpen()
+        Focus()
+
+    End Sub
+    Private Sub StalkerMaint_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Dispose()
+
+    End Sub
+
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Close()
+    End Sub
+
+    Private Sub btnShortCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShortCut.Click
+        ' Exactly one bUse flag is true when the editor opens. Because they are Shared, the last
+        ' shortcut button pressed decides their values for every open window.
+        bUseCoP = True
+        bUseSoC = False
+        bUseCS = False
+        Dim ShortCuts As New ShortCuts
+        ' Setting Owner keeps the editor above this form, and it is minimized and closed along
+        ' with it.
+        ShortCuts.Owner = Me
+        ShortCuts.Show()
+    End Sub
+
+    Private Sub btnShortCutCS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShortCutCS.Click
+        bUseCoP = False
+        bUseSoC = False
+        bUseCS = True
+        Dim ShortCutsCS As New ShortCuts
+        ShortCutsCS.Owner = Me
+        ShortCutsCS.Show()
+
+    End Sub
+
+    Private Sub btnShortCutSOC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShortCutSOC.Click
+        bUseCoP = False
+        bUseSoC = True
+        bUseCS = False
+        Dim ShortCutsSOC As New ShortCuts
+        ShortCutsSOC.Owner = Me
+        ShortCutsSOC.Show()
+
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim About As New About
+        About.Owner = Me
+        About.Show()
+    End Sub
+
+    Private Function GetOSInfo() As String
+        Dim sRetVal As String
+        Dim iVer As Integer = 0
+        Dim verInfo As OSVERSIONINFO = New OSVERSIONINFO
+        Dim verInfoEx As OSVERSIONINFOEX = New OSVERSIONINFOEX
+        iVer = 0
+        Dim ServicePack As String = String.Empty
+
+        ' The size field must be set before the version call, because the Windows API uses it to
+        ' tell which structure layout it was given.
+        verInfo.dwOSVersionInfoSize = Runtime.InteropServices.Marshal.SizeOf(GetType(OSVERSIONINFO))
+        verInfoEx.dwOSVersionInfoSize = Runtime.InteropServices.Marshal.SizeOf(GetType(OSVERSIONINFOEX))
+        Try
+            ' Only Win32Windows takes the first branch. Every other platform value is handled as
+            ' the NT family.
+            iVer = Environment.OSVersion.Platform
+            Select Case (iVer)
+                Case PlatformID.Win32Windows
+                    iVer = GetVersionAdv(verInfo)
+
+                    ServicePack = "v" & verInfo.dwMajorVersion & "." & _
+                       verInfo.dwMinorVersion & "." & _
+                       verInfo.dwBuildNumber & _
+                       Environment.NewLine & _
+                       verInfo.szCSDVersion
+
+                    Select Case CInt(Len(verInfo))
+                        Case 0
+                            sRetVal = "Windows 95 " & ServicePack
+                        Case 10
+                            sRetVal = "Windows 98 " & ServicePack
+                        Case 9
+                            sRetVal = "Windows ME " & ServicePack
+                    End Select
+                Case Else
+                    iVer = GetVersionEx(verInfoEx)
+                    ' For example, 6.1 build 7601 with "Service Pack 1" and service pack 1.0 gives
+                    ' "v6.1.7601Service Pack 1 (1.0)". No separator is placed between the build
+                    ' number and the service pack text.
+                    ServicePack = "v" & verInfoEx.dwMajorVersion & "." & _
+                       verInfoEx.dwMinorVersion & "." & _
+                       verInfoEx.dwBuildNumber & _
+                       verInfoEx.szCSDVersion & " (" & verInfoEx.wServicePackMajor & "." & verInfoEx.wServicePackMinor & ")"
+
+                    Select Case verInfoEx.dwMajorVersion
+                        Case 4
+                            sRetVal = "Windows NT 4 " & ServicePack
+                        Case 5
+                            Select Case verInfoEx.dwMinorVersion
+                                Case 0
+                                    ' In this mapping, product type 1 is treated as a workstation,
+                                    ' 3 as a server and 2 as a domain controller.
+                                    Select Case verInfoEx.wProductType
+                                        Case 1
+                                            sRetVal = "Windows 2000 Pro " & ServicePack
+                                        Case 3
+                                            ' The suite bits are tested in a fixed order and the
+                                            ' first match wins, so a mask with several bits set
+                                            ' reports the earliest one.
+                                            If (verInfoEx.wSuiteMask And &H80) = &H80 Then
+                                                sRetVal = "Windows 2000 Datacenter Server " & ServicePack
+                                            ElseIf (verInfoEx.wSuiteMask And &H2) = &H2 Then
+                                                sRetVal = "Windows 2000 Advanced Server " & ServicePack
+                                            ElseIf (verInfoEx.wSuiteMask And &H1) = &H1 Then
+                                                sRetVal = "Windows 2000 Small Business Server " & ServicePack
+                                            Else
+                                                sRetVal = "Windows 2000 Server " & ServicePack
+                                            End If
+                                        Case 2
+                                            If (verInfoEx.wSuiteMask And &H80) = &H80 Then
+                                                sRetVal = "Windows 2000 Datacenter Server Domain Controller " & ServicePack
+                                            ElseIf (verInfoEx.wSuiteMask And &H2) = &H2 Then
+                                                sRetVal = "Windows 2000 Advanced Server Domain Controller " & ServicePack
+                                            ElseIf (verInfoEx.wSuiteMask And &H1) = &H1 Then
+                                                sRetVal = "Windows 2000 Small Business Server Domain Controller " & ServicePack
+                                            Else
+                                                sRetVal = "Windows 2000 Server Domain Controller " & ServicePack
+                                            End If
+                                    End Select
+
+                                Case 1
+                                    If (verInfoEx.wSuiteMask And &H200) = &H200 Then
+                                        sRetVal = "Windows XP Home Edition " & ServicePack
+                                    Else
+                                        sRetVal = "Windows XP Professional Edition " & ServicePack
+                                    End If
+                                Case 2
+                                    Select Case verInfoEx.wProductType
+                                        Case 1
+                                            sRetVal = "Windows XP Professional x64 Edition " & ServicePack
+                                        Case 3
+                                            ' Plain and R2 releases share the same version numbers
+                                            ' and are told apart only by this system metric.
+                                            If GetSystemMetrics(SM_SERVERR2) = 1 Then
+                                                sRetVal = "Windows Server 2003 R2 " & ServicePack
+                                            Else
+                                                sRetVal = "Windows Server 2003 " & ServicePack
+                                            End If
+                                        Case 2
+                                            If GetSystemMetrics(SM_SERVERR2) = 1 Then
+                                                sRetVal = "Windows Server 2003 R2 Domain Controller " & ServicePack
+                                            Else
+                                                sRetVal = "Windows Server 2003 Domain Controller " & ServicePack
+                                            End If
+
+                                    End Select
+                            End Select
+
+                        Case 6
+
+                            If verInfoEx.wProductType = 1 Then
+                                If (verInfoEx.wSuiteMask And &H200) = &H200 Then
+                                    sRetVal = "Windows Vista (Home Premium, Home Basic, or Home Ultimate) Edition "
+                                ElseIf verInfoEx.dwMinorVersion = 0 Then
+                                    sRetVal = "Windows Vista (Enterprize or Business) " & ServicePack
+                                ElseIf verInfoEx.dwMinorVersion = 1 Then
+                                    ' Drops a zero service pack suffix, so "v6.1.7600 (0.0)"
+                                    ' becomes "v6.1.7600 ".
+                                    ServicePack = Replace(Trim(ServicePack), "(0.0)", "")
+                                    sRetVal = "Windows 7 " & ServicePack
+                                Else
+                                    sRetVal = "Microsoft Windows Server 2008 R2 " & ServicePack
+                                End If
+                            Else
+                                sRetVal = "Windows Server (Longhorn) " & ServicePack
+
+                            End If
+
+                    End Select
+
+            End Select
+
+        Catch
+            ' Any exception shows the last Win32 error code and returns an empty string, so the OS
+            ' status label stays blank.
+            MessageBox.Show(GetLastError().ToString())
+            sRetVal = String.Empty
+
+        Finally
+        End Try
+
+        Return sRetVal
+
+    End Function
+
+    Private Function GetUserInfo() As String
+        Dim sR As String = ""
+        Dim s As String = ""
+        Dim id As System.Security.Principal.WindowsIdentity = _
+          System.Security.Principal.WindowsIdentity.GetCurrent
+
+        sR = " Computer && User Names: " & id.Name
+        s = Trim(sR)
+        Return sR
+
+    End Function
+
+    ''' <summary>
+    ''' Clears first, then for each found game loads fsgame.ltx from the install folder into "L" and
+    ''' user.ltx from the save folder into "R".
+    ''' </summary>
+    Private Sub AutoOpen()
+        ClearAll()
+        Dim sSoCR As String = ""
+        Dim sUserRC As String = ""
+        If bFoundCoP = True Then
+            sSoCR = Trim(lblFoundCoP.Text) & "\fsgame.ltx"
+            ' Collapses the doubled separator that appears when the folder already ends in a
+            ' backslash. For example, "C:\Games\\fsgame.ltx" becomes "C:\Games\fsgame.ltx".
+            sSoCR = Replace(Trim(sSoCR), "\\", "\")
+            FileLoadCOP(Trim(sSoCR), "L")
+            sUserRC = Trim(sSaveFilesPath) & "\user.ltx"
+            sUserRC = Replace(Trim(sUserRC), "\\", "\")
+            FileLoadCOP(Trim(sUserRC), "R")
+
+        End If
+        If bFoundSoC = True Then
+            sSoCR = Trim(lblFoundSoC.Text) & "\fsgame.ltx"
+            sSoCR = Replace(Trim(sSoCR), "\\", "\")
+            FileLoadSOC(Trim(sSoCR), "L")
+            sUserRC = Trim(sSaveFilesPathSOC) & "\user.ltx"
+            sUserRC = Replace(Trim(sUserRC), "\\", "\")
+            FileLoadSOC(Trim(sUserRC), "R")
+
+        End If
+        If bFoundCS = True Then
+            sSoCR = Trim(lblFoundCS.Text) & "\fsgame.ltx"
+            sSoCR = Replace(Trim(sSoCR), "\\", "\")
+            FileLoadCS(Trim(sSoCR), "L")
+            sUserRC = Trim(sSaveFilesPathCS) & "\user.ltx"
+            sUserRC = Replace(Trim(sUserRC), "\\", "\")
+            FileLoadCS(Trim(sUserRC), "R")
+        End If
+
+    End Sub
+
+End Class
