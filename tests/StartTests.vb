@@ -1,0 +1,43 @@
+Imports Microsoft.Win32
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub OpensWithEachEditionFromTheRegistryAndItsFiles()
+        Dim form = MainForm.Start()
+        Dim v = Environment.OSVersion.Version
+        Assert.Contains("v" & v.Major & "." & v.Minor & "." & v.Build, form.OS.Text)
+        Assert.EndsWith(Environment.UserName, form.Names.Text)
+        Assert.StartsWith("Note:", form.Warning.Text)
+        For Each tab In Tabs(form)
+            Assert.Equal("c:\games\" & tab.Folder, tab.Path.Text)
+            Assert.Equal("Version: " & tab.Version, tab.VersionLabel.Text)
+            Assert.Equal("Key: stand-in-" & tab.Folder, tab.Key.Text)
+            Assert.Equal("User name: stand-in user", tab.UserName.Text)
+            Assert.Equal(Lines("c:/games/" & tab.Folder & "/fsgame.ltx"), Texts(tab.Left))
+            Assert.Equal(Lines("c:/saves/" & tab.Folder & "/user.ltx"), Texts(tab.Right))
+        Next
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnEditionMissingFromTheRegistryIsNotFoundAndItsTabIsOff()
+        Dim gsc = Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\GSC Game World", True)
+        gsc.OpenSubKey("STALKER-STCS", True).DeleteValue("InstallUserName")
+        Try
+            Dim form = MainForm.Start()
+            Dim cs = Tabs(form)(1)
+            Assert.Equal("CS not found.", cs.Path.Text)
+            Assert.Empty(cs.Left.Nodes)
+            For Each control As Control In {cs.Gamedata, cs.BrowseLeft, cs.BrowseRight, cs.SaveLeft, cs.SaveRight, cs.UndoLeft, cs.UndoRight, cs.Left, cs.Right, cs.ShortCut}
+                Assert.False(control.Enabled, control.Name)
+            Next
+            Assert.Equal("c:\games\soc", form.lblFoundSoC.Text)
+            Assert.True(form.btnGamedataTrueSOC.Enabled)
+            form.Close()
+        Finally
+            gsc.OpenSubKey("STALKER-STCS", True).SetValue("InstallUserName", "stand-in user")
+        End Try
+    End Sub
+
+End Class
