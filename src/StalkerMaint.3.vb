@@ -239,7 +239,7 @@ Partial Public Class StalkerMaint
         End Try
     End Sub
 
-    Private Sub btnGotoCOP_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGotoCOP_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGotoCOP.Click
         Browses(lblFoundCoP.Text)
     End Sub
 
@@ -248,7 +248,7 @@ Partial Public Class StalkerMaint
         Browses(sSaveFilesPath)
     End Sub
 
-    Private Sub btnGamedataTrue_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGamedataTrue_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGamedataTrue.Click
         If tvLeft.Nodes.Count = 0 Then
             Return
         End If
@@ -300,7 +300,7 @@ Partial Public Class StalkerMaint
     ''' holds the lines as loaded. Rebuilt nodes get no back colour, so edit and toggle marks
     ''' disappear.
     ''' </summary>
-    Private Sub btnUndoLeft_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUndoLeft_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUndoLeft.Click
         tbInput.Text = ""
         tbInput.Enabled = False
         tbInput.Visible = False
@@ -318,7 +318,7 @@ Partial Public Class StalkerMaint
         Next
     End Sub
 
-    Private Sub btnSaveLeft_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveLeft_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveLeft.Click
         ' An empty tree returns before the dialog, so an empty file is never written from here.
         If tvLeft.Nodes.Count < 1 Then
             Return
@@ -338,7 +338,7 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub btnUndoRight_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUndoRight_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUndoRight.Click
         tbInputRight.Text = ""
         tbInputRight.Enabled = False
         tbInputRight.Visible = False
@@ -356,7 +356,7 @@ Partial Public Class StalkerMaint
         Next
     End Sub
 
-    Private Sub btnSaveRight_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveRight_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveRight.Click
         If tvRight.Nodes.Count < 1 Then
             Return
         End If
@@ -575,7 +575,7 @@ Partial Public Class StalkerMaint
     End Sub
 
 
-    Private Sub tbInput_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tbInput_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbInput.KeyUp
         If e.KeyValue = Keys.Enter Then
             ' Enter is turned into Tab so focus leaves the box, and its LostFocus handler applies
             ' the edit.
@@ -584,23 +584,23 @@ Partial Public Class StalkerMaint
         End If
     End Sub
 
-    Private Sub tbInput_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbInput_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbInput.LostFocus
         ' Losing focus is what applies the edit; there is no separate confirm step.
         EditNodesCOP("Edit", tbInput, "L")
     End Sub
 
-    Private Sub tbInputRight_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) 
+    Private Sub tbInputRight_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbInputRight.KeyUp
         If e.KeyValue = Keys.Enter Then
             SendKeys.Send(Chr(9))
             e.Handled = True
         End If
     End Sub
 
-    Private Sub tbInputRight_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbInputRight_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbInputRight.LostFocus
         EditNodesCOP("Edit", tbInputRight, "R")
     End Sub
 
-    Private Sub tvLeft_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tvLeft_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvLeft.DoubleClick
         If tvLeft.Nodes.Count = 0 Then
             Return
         End If
@@ -610,14 +610,14 @@ Partial Public Class StalkerMaint
         tbInput.Enabled = True
     End Sub
 
-    Private Sub tvLeft_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tvLeft_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvLeft.KeyUp
         ' Delete removes the selected line at once; Undo is the only way back.
         If e.KeyCode = Keys.Delete Then
             EditNodesCOP("Delete", tbInput, "L")
         End If
     End Sub
 
-    Private Sub tvRight_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tvRight_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvRight.DoubleClick
         If tvRight.Nodes.Count = 0 Then
             Return
         End If
@@ -627,12 +627,12 @@ Partial Public Class StalkerMaint
         tbInputRight.Enabled = True
     End Sub
 
-    Private Sub tvRight_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tvRight_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvRight.KeyUp
         If e.KeyCode = Keys.Delete Then
             EditNodesCOP("Delete", tbInputRight, "R")
         End If
     End Sub
-    Private Sub btnGotoCS_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGotoCS_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGotoCS.Click
         Browses(lblFoundCS.Text)
     End Sub
 

@@ -6,7 +6,7 @@ Partial Public Class StalkerMaint
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub btnGamedataTrueCS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnGamedataTrueCS_Click(sender As System.Object, e As System.EventArgs) Handles btnGamedataTrueCS.Click
    
         If tvLeftCS.Nodes.Count = 0 Then Exit Sub
 
@@ -41,7 +41,7 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub btnUndoLeftCS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnUndoLeftCS_Click(sender As System.Object, e As System.EventArgs) Handles btnUndoLeftCS.Click
 
        tbInputLeftCS.Text = ""
        tbInputLeftCS.Enabled = False
@@ -65,7 +65,7 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub btnSaveLeftCS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSaveLeftCS_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveLeftCS.Click
 
         ' An empty tree is never saved.
         If (tvLeftCS.Nodes.Count) < 1 Then Exit Sub
@@ -85,7 +85,7 @@ Partial Public Class StalkerMaint
    
     End Sub
 
-    Private Sub btnUndoRightCS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnUndoRightCS_Click(sender As System.Object, e As System.EventArgs) Handles btnUndoRightCS.Click
                
          tbInputRightCS.Text = ""
         tbInputRightCS.Enabled = False
@@ -107,7 +107,7 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub btnSaveRightCS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSaveRightCS_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveRightCS.Click
 
         If (tvRightCS.Nodes.Count) < 1 Then Exit Sub
 
@@ -314,7 +314,7 @@ Partial Public Class StalkerMaint
     End Sub
 
   
-    Private Sub tbInputLeftCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub tbInputLeftCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tbInputLeftCS.KeyUp
         If e.KeyValue = Keys.Enter Then
             ' Enter becomes a Tab so focus leaves the box, and its LostFocus handler commits the
             ' edit; there is no other commit path.
@@ -323,22 +323,22 @@ Partial Public Class StalkerMaint
         End If    
     End Sub
 
-    Private Sub tbInputLeftCS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbInputLeftCS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbInputLeftCS.LostFocus
         EditNodesCS("Edit", tbInputLeftCS, "L")
     End Sub
 
-        Private Sub tbInputRightCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+        Private Sub tbInputRightCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tbInputRightCS.KeyUp
         If e.KeyValue = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send ( Chr(9) )
             e.Handled = True
         End If    
     End Sub
 
-       Private Sub tbInputRightCS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+       Private Sub tbInputRightCS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbInputRightCS.LostFocus
        EditNodesCS("Edit", tbInputRightCS, "R")
     End Sub
 
-    Private Sub tvLeftCS_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub tvLeftCS_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles tvLeftCS.DoubleClick
         If tvLeftCS.Nodes.Count = 0 Then Exit Sub
 
         ' This opens the selected line for editing; the edit is committed when the box loses
@@ -348,7 +348,7 @@ Partial Public Class StalkerMaint
         tbInputLeftCS.Enabled = True
     End Sub
 
-    Private Sub tvLeftCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub tvLeftCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tvLeftCS.KeyUp
         If e.KeyCode = Keys.Delete Then
             ' The shared tbInput is passed only to fill the argument; Delete ignores its text.
             EditNodesCS("Delete", tbInput, "L")
@@ -356,7 +356,7 @@ Partial Public Class StalkerMaint
     End Sub
 
 
-       Private Sub tvRightCS_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+       Private Sub tvRightCS_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles tvRightCS.DoubleClick
         If tvRightCS.Nodes.Count = 0 Then Exit Sub
 
         tbInputRightCS.Text = Trim(tvRightCS.SelectedNode.Text)
@@ -364,14 +364,14 @@ Partial Public Class StalkerMaint
         tbInputRightCS.Enabled = True
     End Sub
 
-    Private Sub tvRightCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub tvRightCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tvRightCS.KeyUp
         If e.KeyCode = Keys.Delete Then
             EditNodesCS("Delete", tbInput, "R")
         End If
     End Sub
 
 
-    Private Sub btnGotoSOC_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnGotoSOC_Click(sender As System.Object, e As System.EventArgs) Handles btnGotoSOC.Click
         Browses(lblFoundSoC.Text)
     End Sub
 
@@ -448,7 +448,7 @@ Partial Public Class StalkerMaint
         End If
     End Sub
 
-      Private Sub btnUndoRightSOC_Click(sender As System.Object, e As System.EventArgs)
+      Private Sub btnUndoRightSOC_Click(sender As System.Object, e As System.EventArgs) Handles btnUndoRightSOC.Click
                
          tbInputRightSOC.Text = ""
         tbInputRightSOC.Enabled = False
@@ -470,7 +470,7 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub btnSaveRightSOC_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSaveRightSOC_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveRightSOC.Click
 
         If (tvRightSOC.Nodes.Count) < 1 Then Exit Sub
 

@@ -196,14 +196,14 @@ Partial Public Class StalkerMaint
     End Sub
 
 
-    Private Sub tbInputRightSOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tbInputRightSOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbInputRightSOC.KeyUp
         If e.KeyValue = Keys.Enter Then
             SendKeys.Send(Chr(9))
             e.Handled = True
         End If
     End Sub
 
-    Private Sub tbInputRightSOC_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbInputRightSOC_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbInputRightSOC.LostFocus
         EditNodesSOC("Edit", Me.tbInputRightSOC, "R")
     End Sub
 
@@ -226,14 +226,14 @@ Partial Public Class StalkerMaint
     End Sub
 
 
-    Private Sub tvRightSOC_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tvRightSOC_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvRightSOC.DoubleClick
         If Me.tvRightSOC.Nodes.Count = 0 Then Exit Sub
         Me.tbInputRightSOC.Text = Trim(Me.tvRightSOC.SelectedNode.Text)
         Me.tbInputRightSOC.Visible = True
         Me.tbInputRightSOC.Enabled = True
     End Sub
 
-    Private Sub tvRightSOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tvRightSOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvRightSOC.KeyUp
         If e.KeyCode = Keys.Delete Then
             EditNodesSOC("Delete", Me.tbInput, "R")
         End If

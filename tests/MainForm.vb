@@ -6,29 +6,56 @@ Imports System.Reflection
 ''' </summary>
 Module MainForm
 
-    ''' <summary>One edition's tab: its folders on the stand-in machine and its controls.</summary>
+    ''' <summary>One side of a tab: fsgame.ltx on the left, user.ltx on the right.</summary>
+    Class Side
+        Public Tree As TreeView, Box As TextBox, Undo, Save, Browse As Button
+        ''' <summary>The folder as the program names it, and the file the side shows.</summary>
+        Public Folder, FileName As String
+
+        ''' <summary>The file's lines as loaded into the tree.</summary>
+        Function Loaded() As String()
+            Return Lines(Folder.TrimEnd("\"c).Replace("\", "/") & "/" & FileName)
+        End Function
+    End Class
+
+    ''' <summary>One edition's tab and what the stand-in machine holds for it.</summary>
     Class Tab
         Public Folder, Version As String
         Public Path, VersionLabel, Key, UserName As Label
-        Public Left, Right As TreeView
-        Public LeftBox, RightBox As TextBox
-        Public Gamedata, UndoLeft, UndoRight, SaveLeft, SaveRight, BrowseLeft, BrowseRight, ShortCut As Button
+        Public Gamedata, ShortCut As Button
+        Public Left, Right As Side
+
+        Function Sides() As Side()
+            Return {Left, Right}
+        End Function
+
+        ''' <summary>Brings the tab to the front, as a click on it does.</summary>
+        Sub Choose()
+            CType(Left.Tree.Parent.Parent, TabControl).SelectedTab = Left.Tree.Parent
+            Application.DoEvents()
+        End Sub
     End Class
 
     Function Tabs(ByVal f As Global.StalkerMaint.StalkerMaint) As Tab()
         Return {
             New Tab With {.Folder = "cop", .Version = "1.6.02", .Path = f.lblFoundCoP, .VersionLabel = f.lblVersionCOP, .Key = f.lblKeyCOP,
-                .UserName = f.lblUserNameCOP, .Left = f.tvLeft, .Right = f.tvRight, .LeftBox = f.tbInput, .RightBox = f.tbInputRight,
-                .Gamedata = f.btnGamedataTrue, .UndoLeft = f.btnUndoLeft, .UndoRight = f.btnUndoRight, .SaveLeft = f.btnSaveLeft,
-                .SaveRight = f.btnSaveRight, .BrowseLeft = f.btnGotoCOP, .BrowseRight = f.btnGotoCOPuserltx, .ShortCut = f.btnShortCut},
+                .UserName = f.lblUserNameCOP, .Gamedata = f.btnGamedataTrue, .ShortCut = f.btnShortCut,
+                .Left = New Side With {.Tree = f.tvLeft, .Box = f.tbInput, .Undo = f.btnUndoLeft, .Save = f.btnSaveLeft,
+                    .Browse = f.btnGotoCOP, .Folder = "c:\games\cop", .FileName = "fsgame.ltx"},
+                .Right = New Side With {.Tree = f.tvRight, .Box = f.tbInputRight, .Undo = f.btnUndoRight, .Save = f.btnSaveRight,
+                    .Browse = f.btnGotoCOPuserltx, .Folder = "c:\saves\cop\", .FileName = "user.ltx"}},
             New Tab With {.Folder = "cs", .Version = "1.5.10", .Path = f.lblFoundCS, .VersionLabel = f.lblVersionCS, .Key = f.lblKeyCS,
-                .UserName = f.lblUserNameCS, .Left = f.tvLeftCS, .Right = f.tvRightCS, .LeftBox = f.tbInputLeftCS, .RightBox = f.tbInputRightCS,
-                .Gamedata = f.btnGamedataTrueCS, .UndoLeft = f.btnUndoLeftCS, .UndoRight = f.btnUndoRightCS, .SaveLeft = f.btnSaveLeftCS,
-                .SaveRight = f.btnSaveRightCS, .BrowseLeft = f.btnGotoCS, .BrowseRight = f.btnGotoCSuserltx, .ShortCut = f.btnShortCutCS},
+                .UserName = f.lblUserNameCS, .Gamedata = f.btnGamedataTrueCS, .ShortCut = f.btnShortCutCS,
+                .Left = New Side With {.Tree = f.tvLeftCS, .Box = f.tbInputLeftCS, .Undo = f.btnUndoLeftCS, .Save = f.btnSaveLeftCS,
+                    .Browse = f.btnGotoCS, .Folder = "c:\games\cs", .FileName = "fsgame.ltx"},
+                .Right = New Side With {.Tree = f.tvRightCS, .Box = f.tbInputRightCS, .Undo = f.btnUndoRightCS, .Save = f.btnSaveRightCS,
+                    .Browse = f.btnGotoCSuserltx, .Folder = "c:\saves\cs\", .FileName = "user.ltx"}},
             New Tab With {.Folder = "soc", .Version = "1.0006", .Path = f.lblFoundSoC, .VersionLabel = f.lblVersionSOC, .Key = f.lblKeySOC,
-                .UserName = f.lblUserNameSOC, .Left = f.tvLeftSOC, .Right = f.tvRightSOC, .LeftBox = f.tbInputLeftSOC, .RightBox = f.tbInputRightSOC,
-                .Gamedata = f.btnGamedataTrueSOC, .UndoLeft = f.btnUndoLeftSOC, .UndoRight = f.btnUndoRightSOC, .SaveLeft = f.btnSaveLeftSOC,
-                .SaveRight = f.btnSaveRightSOC, .BrowseLeft = f.btnGotoSOC, .BrowseRight = f.btnGotoSOCuserltx, .ShortCut = f.btnShortCutSOC}}
+                .UserName = f.lblUserNameSOC, .Gamedata = f.btnGamedataTrueSOC, .ShortCut = f.btnShortCutSOC,
+                .Left = New Side With {.Tree = f.tvLeftSOC, .Box = f.tbInputLeftSOC, .Undo = f.btnUndoLeftSOC, .Save = f.btnSaveLeftSOC,
+                    .Browse = f.btnGotoSOC, .Folder = "c:\games\soc", .FileName = "fsgame.ltx"},
+                .Right = New Side With {.Tree = f.tvRightSOC, .Box = f.tbInputRightSOC, .Undo = f.btnUndoRightSOC, .Save = f.btnSaveRightSOC,
+                    .Browse = f.btnGotoSOCuserltx, .Folder = "c:\saves\soc\", .FileName = "user.ltx"}}}
     End Function
 
     ''' <summary>
@@ -59,6 +86,34 @@ Module MainForm
         Method(control, "On" & eventName).Invoke(control, New Object() {If(e, EventArgs.Empty)})
         Application.DoEvents()
     End Sub
+
+    ''' <summary>
+    ''' Runs an action that opens modal dialogs and answers each as a user would: a file dialog gets
+    ''' the file name given (or is cancelled without one), any other window is closed. Returns the
+    ''' windows answered.
+    ''' </summary>
+    Function Answering(ByVal action As Action, Optional ByVal fileName As String = Nothing) As List(Of Form)
+        Dim open = Application.OpenForms.Cast(Of Form).ToList
+        Dim answered As New List(Of Form)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each dialog In Application.OpenForms.Cast(Of Form).Except(open).Except(answered).ToList
+                        answered.Add(dialog)
+                        Dim name = dialog.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                        If name IsNot Nothing AndAlso fileName IsNot Nothing Then
+                            name.Text = fileName
+                            dialog.AcceptButton.PerformClick()
+                        Else
+                            dialog.Close()
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            action()
+        End Using
+        Return answered
+    End Function
 
     ''' <summary>The lines of a file on the stand-in machine as the trees show them.</summary>
     Function Lines(ByVal path As String) As String()

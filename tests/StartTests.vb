@@ -14,8 +14,9 @@ Public Class StartTests
             Assert.Equal("Version: " & tab.Version, tab.VersionLabel.Text)
             Assert.Equal("Key: stand-in-" & tab.Folder, tab.Key.Text)
             Assert.Equal("User name: stand-in user", tab.UserName.Text)
-            Assert.Equal(Lines("c:/games/" & tab.Folder & "/fsgame.ltx"), Texts(tab.Left))
-            Assert.Equal(Lines("c:/saves/" & tab.Folder & "/user.ltx"), Texts(tab.Right))
+            For Each side In tab.Sides
+                Assert.Equal(side.Loaded, Texts(side.Tree))
+            Next
         Next
         form.Close()
     End Sub
@@ -28,9 +29,14 @@ Public Class StartTests
             Dim form = MainForm.Start()
             Dim cs = Tabs(form)(1)
             Assert.Equal("CS not found.", cs.Path.Text)
-            Assert.Empty(cs.Left.Nodes)
-            For Each control As Control In {cs.Gamedata, cs.BrowseLeft, cs.BrowseRight, cs.SaveLeft, cs.SaveRight, cs.UndoLeft, cs.UndoRight, cs.Left, cs.Right, cs.ShortCut}
+            Assert.Empty(cs.Left.Tree.Nodes)
+            For Each control As Control In {cs.Gamedata, cs.ShortCut}
                 Assert.False(control.Enabled, control.Name)
+            Next
+            For Each side In cs.Sides
+                For Each control As Control In {side.Tree, side.Undo, side.Save, side.Browse}
+                    Assert.False(control.Enabled, control.Name)
+                Next
             Next
             Assert.Equal("c:\games\soc", form.lblFoundSoC.Text)
             Assert.True(form.btnGamedataTrueSOC.Enabled)
