@@ -162,7 +162,7 @@ Partial Public Class StalkerMaint
         
     End Sub
 
-    Private Sub FileSaveFSGame(ByVal sFileName As String)
+    Private Sub FileSaveFSGame(ByVal sFileName As String, ByVal oTree As TreeView)
         ' The file is overwritten, not appended, and written as ASCII, so any non-ASCII character
         ' in a node is saved as "?".
         Try
@@ -177,7 +177,7 @@ Partial Public Class StalkerMaint
             ' Top-level nodes are written even when blank, so empty lines from the loaded file
             ' survive. Blank child nodes are dropped. Nodes built by FileLoadCOP are all
             ' top-level.
-            For Each speakerNode In tvLeft.Nodes
+            For Each speakerNode In oTree.Nodes
 
                 ' Write textual information to file.
                 sw.WriteLine(Trim(speakerNode.Text))
@@ -203,7 +203,7 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub FileSaveUser(ByVal sFileName As String)
+    Private Sub FileSaveUser(ByVal sFileName As String, ByVal oTree As TreeView)
         Try
 
             ' Create an instance of StreamWriter to write text to a file.
@@ -213,8 +213,8 @@ Partial Public Class StalkerMaint
             Dim speakerNode As TreeNode
             Dim chapterNode As TreeNode
 
-            ' Same output rules as FileSaveFSGame, applied to the right-hand tree.
-            For Each speakerNode In tvRight.Nodes
+            ' Same output rules as FileSaveFSGame.
+            For Each speakerNode In oTree.Nodes
 
                 ' Write textual information to file.
                 sw.WriteLine(Trim(speakerNode.Text))
@@ -333,7 +333,7 @@ Partial Public Class StalkerMaint
         SaveFileDialog1.OverwritePrompt = True
 
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-            FileSaveFSGame(Trim(SaveFileDialog1.FileName))
+            FileSaveFSGame(Trim(SaveFileDialog1.FileName), tvLeft)
         End If
 
     End Sub
@@ -370,7 +370,7 @@ Partial Public Class StalkerMaint
         SaveFileDialog1.OverwritePrompt = True
 
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-            FileSaveUser(Trim(SaveFileDialog1.FileName))
+            FileSaveUser(Trim(SaveFileDialog1.FileName), tvRight)
         End If
 
     End Sub

@@ -80,7 +80,7 @@ Partial Public Class StalkerMaint
         SaveFileDialog1.OverwritePrompt = True
 
         If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-             FileSaveFSGame(Trim(SaveFileDialog1.FileName))                
+             FileSaveFSGame(Trim(SaveFileDialog1.FileName), tvLeftCS)                
         End If
    
     End Sub
@@ -121,7 +121,7 @@ Partial Public Class StalkerMaint
         SaveFileDialog1.OverwritePrompt = True
 
         If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-             FileSaveUser(Trim(SaveFileDialog1.FileName))
+             FileSaveUser(Trim(SaveFileDialog1.FileName), tvRightCS)
         End If
                                         
     End Sub
@@ -444,7 +444,7 @@ Partial Public Class StalkerMaint
         SaveFileDialog1.OverwritePrompt = True
 
         If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-             FileSaveFSGame(Trim(SaveFileDialog1.FileName))                
+             FileSaveFSGame(Trim(SaveFileDialog1.FileName), tvLeftSOC)                
         End If
     End Sub
 
@@ -483,7 +483,7 @@ Partial Public Class StalkerMaint
         SaveFileDialog1.OverwritePrompt = True
 
         If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-             FileSaveUser(Trim(SaveFileDialog1.FileName))
+             FileSaveUser(Trim(SaveFileDialog1.FileName), tvRightSOC)
         End If
                                         
     End Sub

@@ -4,7 +4,7 @@ Public Class FileTests
     <Fact>
     Public Sub SaveAsWritesTheTabsTreeToTheFileChosen()
         Dim form = MainForm.Start()
-        For Each tab In Tabs(form).Take(1)
+        For Each tab In Tabs(form)
             tab.Choose()
             For Each side In tab.Sides
                 side.Tree.Nodes(2).Text = "edited on " & tab.Folder
