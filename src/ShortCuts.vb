@@ -1,6 +1,9 @@
 Imports IWshRuntimeLibrary
 
 Public Class ShortCuts
+    ' The current user's desktop folder, which every shortcut path is built on.
+    Private ReadOnly sDesktop As String = Environment.GetFolderPath(Environment.SpecialFolder.Desktop) & "\"
+
     Private Sub ShortCuts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Show()
         Me.Refresh()
@@ -44,7 +47,7 @@ Public Class ShortCuts
 
     Function IsShortcutPresent(ByVal sGame As String) As Boolean
         ' The name is trimmed and looked up in the desktop folder only.
-        If IO.File.Exists("C:\Users\Garvero\Desktop\" & Trim(sGame)) Then
+        If IO.File.Exists(sDesktop & Trim(sGame)) Then
             Return True
         End If
         Return False
@@ -58,8 +61,8 @@ Public Class ShortCuts
             Dim IsShortcutPresentResponse As Boolean = IsShortcutPresent("S.T.A.L.K.E.R. - Call of Pripyat.lnk")
             If (IsShortcutPresentResponse) Then
                 Try
-                    IO.File.Delete("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Call of Pripyat.lnk")
-                    oLink = oShell.CreateShortcut("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Call of Pripyat.lnk")
+                    IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Call of Pripyat.lnk")
+                    oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Call of Pripyat.lnk")
                     oLink.TargetPath = Trim(StalkerMaint.lblFoundCoP.Text) & "\Stalker-COP.exe"
                     ' WindowStyle 3 starts the game maximized.
                     oLink.WindowStyle = 3
@@ -73,7 +76,7 @@ Public Class ShortCuts
                 End Try
             Else
                 Try
-                    oLink = oShell.CreateShortcut("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Call of Pripyat.lnk")
+                    oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Call of Pripyat.lnk")
                     oLink.TargetPath = Trim(StalkerMaint.lblFoundCoP.Text) & "\Stalker-COP.exe"
                     oLink.WindowStyle = 3
                     oLink.Description = "Shortcut created by StalkerMaint."
@@ -91,8 +94,8 @@ Public Class ShortCuts
                 ' The old file is deleted first because CreateShortcut on an existing path opens
                 ' that shortcut with its saved fields, so arguments from an earlier run would
                 ' survive when a box is now unchecked.
-                IO.File.Delete("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Clear Sky.lnk")
-                oLink = oShell.CreateShortcut("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Clear Sky.lnk")
+                IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Clear Sky.lnk")
+                oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Clear Sky.lnk")
                 ' The target sits in the bin subfolder, but the working folder stays the install
                 ' root.
                 oLink.TargetPath = Trim(StalkerMaint.lblFoundCS.Text) & "\bin\xrEngine.exe"
@@ -111,7 +114,7 @@ Public Class ShortCuts
                 oLink.Save()
             Else
                 Try
-                    oLink = oShell.CreateShortcut("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Clear Sky.lnk")
+                    oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Clear Sky.lnk")
                     oLink.TargetPath = Trim(StalkerMaint.lblFoundCS.Text) & "\bin\xrEngine.exe"
                     oLink.WindowStyle = 3
                     If (cbNoPrefetch.Checked) Then
@@ -132,8 +135,8 @@ Public Class ShortCuts
         If (StalkerMaint.bFoundSoC And StalkerMaint.bUseSoC) Then
             Dim IsShortcutPresentResponse As Boolean = IsShortcutPresent("S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
             If (IsShortcutPresentResponse) Then
-                IO.File.Delete("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
-                oLink = oShell.CreateShortcut("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
+                IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
+                oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
                 oLink.TargetPath = Trim(StalkerMaint.lblFoundSoC.Text) & "\bin\XR_3DA.exe"
                 oLink.WindowStyle = 3
                 If (cbNoPrefetch.Checked) Then
@@ -153,7 +156,7 @@ Public Class ShortCuts
                 oLink.Save()
             Else
                 Try
-                    oLink = oShell.CreateShortcut("C:\Users\Garvero\Desktop\S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
+                    oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
                     oLink.TargetPath = Trim(StalkerMaint.lblFoundSoC.Text) & "\bin\XR_3DA.exe"
                     oLink.WindowStyle = 3
                     If (cbNoPrefetch.Checked) Then
