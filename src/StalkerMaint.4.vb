@@ -227,7 +227,7 @@ Partial Public Class StalkerMaint
 
         Catch se As Exception
 
-            MessageBox.Show("Error: ", se.ToString, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Error: " & se.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Finally
         End Try

@@ -89,16 +89,15 @@ Module MainForm
 
     ''' <summary>
     ''' Runs an action that opens modal dialogs and answers each as a user would: a file dialog gets
-    ''' the file name given (or is cancelled without one), any other window is closed. Returns the
-    ''' windows answered.
+    ''' the file name given (or is cancelled without one), any other dialog is closed. Returns the
+    ''' dialogs answered.
     ''' </summary>
     Function Answering(ByVal action As Action, Optional ByVal fileName As String = Nothing) As List(Of Form)
-        Dim open = Application.OpenForms.Cast(Of Form).ToList
         Dim answered As New List(Of Form)
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick,
                 Sub()
-                    For Each dialog In Application.OpenForms.Cast(Of Form).Except(open).Except(answered).ToList
+                    For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).Except(answered).ToList
                         answered.Add(dialog)
                         Dim name = dialog.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                         If name IsNot Nothing AndAlso fileName IsNot Nothing Then

@@ -46,4 +46,26 @@ Public Class StartTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AMissingFileIsReportedAsAnErrorAndTheOtherFilesStillOpen()
+        Environment.CurrentDirectory = Environment.GetEnvironmentVariable("HOME")
+        For Each folder In {"cop", "cs", "soc"}
+            IO.File.Move("c:/saves/" & folder & "/user.ltx", "c:/saves/" & folder & "/user.bak")
+        Next
+        Try
+            Dim form As Global.StalkerMaint.StalkerMaint = Nothing
+            Dim answered = Answering(Sub() form = MainForm.Start())
+            Assert.Equal({"Error", "Error", "Error"}, answered.Select(Function(d) d.Text))
+            For Each tab In Tabs(form)
+                Assert.Equal(tab.Left.Loaded, Texts(tab.Left.Tree))
+                Assert.Empty(tab.Right.Tree.Nodes)
+            Next
+            form.Close()
+        Finally
+            For Each folder In {"cop", "cs", "soc"}
+                IO.File.Move("c:/saves/" & folder & "/user.bak", "c:/saves/" & folder & "/user.ltx")
+            Next
+        End Try
+    End Sub
+
 End Class
