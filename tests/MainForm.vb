@@ -14,7 +14,7 @@ Module MainForm
 
         ''' <summary>The file's lines as loaded into the tree.</summary>
         Function Loaded() As String()
-            Return Lines(Folder.TrimEnd("\"c).Replace("\", "/") & "/" & FileName)
+            Return Lines(IO.Path.Combine(Folder, FileName))
         End Function
     End Class
 
@@ -36,26 +36,29 @@ Module MainForm
         End Sub
     End Class
 
+    ''' <summary>The stand-in machine's drive c:, laid out in HOME by stubs/machine.sh.</summary>
+    Public ReadOnly Drive As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "c:")
+
     Function Tabs(ByVal f As Global.StalkerMaint.StalkerMaint) As Tab()
         Return {
             New Tab With {.Folder = "cop", .Version = "1.6.02", .Path = f.lblFoundCoP, .VersionLabel = f.lblVersionCOP, .Key = f.lblKeyCOP,
                 .UserName = f.lblUserNameCOP, .Gamedata = f.btnGamedataTrue, .ShortCut = f.btnShortCut,
                 .Left = New Side With {.Tree = f.tvLeft, .Box = f.tbInput, .Undo = f.btnUndoLeft, .Save = f.btnSaveLeft,
-                    .Browse = f.btnGotoCOP, .Folder = "c:\games\cop", .FileName = "fsgame.ltx"},
+                    .Browse = f.btnGotoCOP, .Folder = Drive & "/games/cop", .FileName = "fsgame.ltx"},
                 .Right = New Side With {.Tree = f.tvRight, .Box = f.tbInputRight, .Undo = f.btnUndoRight, .Save = f.btnSaveRight,
-                    .Browse = f.btnGotoCOPuserltx, .Folder = "c:\saves\cop\", .FileName = "user.ltx"}},
+                    .Browse = f.btnGotoCOPuserltx, .Folder = Drive & "/saves/cop/", .FileName = "user.ltx"}},
             New Tab With {.Folder = "cs", .Version = "1.5.10", .Path = f.lblFoundCS, .VersionLabel = f.lblVersionCS, .Key = f.lblKeyCS,
                 .UserName = f.lblUserNameCS, .Gamedata = f.btnGamedataTrueCS, .ShortCut = f.btnShortCutCS,
                 .Left = New Side With {.Tree = f.tvLeftCS, .Box = f.tbInputLeftCS, .Undo = f.btnUndoLeftCS, .Save = f.btnSaveLeftCS,
-                    .Browse = f.btnGotoCS, .Folder = "c:\games\cs", .FileName = "fsgame.ltx"},
+                    .Browse = f.btnGotoCS, .Folder = Drive & "/games/cs", .FileName = "fsgame.ltx"},
                 .Right = New Side With {.Tree = f.tvRightCS, .Box = f.tbInputRightCS, .Undo = f.btnUndoRightCS, .Save = f.btnSaveRightCS,
-                    .Browse = f.btnGotoCSuserltx, .Folder = "c:\saves\cs\", .FileName = "user.ltx"}},
+                    .Browse = f.btnGotoCSuserltx, .Folder = Drive & "/saves/cs/", .FileName = "user.ltx"}},
             New Tab With {.Folder = "soc", .Version = "1.0006", .Path = f.lblFoundSoC, .VersionLabel = f.lblVersionSOC, .Key = f.lblKeySOC,
                 .UserName = f.lblUserNameSOC, .Gamedata = f.btnGamedataTrueSOC, .ShortCut = f.btnShortCutSOC,
                 .Left = New Side With {.Tree = f.tvLeftSOC, .Box = f.tbInputLeftSOC, .Undo = f.btnUndoLeftSOC, .Save = f.btnSaveLeftSOC,
-                    .Browse = f.btnGotoSOC, .Folder = "c:\games\soc", .FileName = "fsgame.ltx"},
+                    .Browse = f.btnGotoSOC, .Folder = Drive & "/games/soc", .FileName = "fsgame.ltx"},
                 .Right = New Side With {.Tree = f.tvRightSOC, .Box = f.tbInputRightSOC, .Undo = f.btnUndoRightSOC, .Save = f.btnSaveRightSOC,
-                    .Browse = f.btnGotoSOCuserltx, .Folder = "c:\saves\soc\", .FileName = "user.ltx"}}}
+                    .Browse = f.btnGotoSOCuserltx, .Folder = Drive & "/saves/soc/", .FileName = "user.ltx"}}}
     End Function
 
     ''' <summary>

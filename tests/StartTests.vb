@@ -10,7 +10,7 @@ Public Class StartTests
         Assert.EndsWith(Environment.UserName, form.Names.Text)
         Assert.StartsWith("Note:", form.Warning.Text)
         For Each tab In Tabs(form)
-            Assert.Equal("c:\games\" & tab.Folder, tab.Path.Text)
+            Assert.Equal(tab.Left.Folder, tab.Path.Text)
             Assert.Equal("Version: " & tab.Version, tab.VersionLabel.Text)
             Assert.Equal("Key: stand-in-" & tab.Folder, tab.Key.Text)
             Assert.Equal("User name: stand-in user", tab.UserName.Text)
@@ -38,7 +38,7 @@ Public Class StartTests
                     Assert.False(control.Enabled, control.Name)
                 Next
             Next
-            Assert.Equal("c:\games\soc", form.lblFoundSoC.Text)
+            Assert.Equal(Tabs(form)(2).Left.Folder, form.lblFoundSoC.Text)
             Assert.True(form.btnGamedataTrueSOC.Enabled)
             form.Close()
         Finally
@@ -48,9 +48,8 @@ Public Class StartTests
 
     <Fact>
     Public Sub AMissingFileIsReportedAsAnErrorAndTheOtherFilesStillOpen()
-        Environment.CurrentDirectory = Environment.GetEnvironmentVariable("HOME")
         For Each folder In {"cop", "cs", "soc"}
-            IO.File.Move("c:/saves/" & folder & "/user.ltx", "c:/saves/" & folder & "/user.bak")
+            IO.File.Move(Drive & "/saves/" & folder & "/user.ltx", Drive & "/saves/" & folder & "/user.bak")
         Next
         Try
             Dim form As Global.StalkerMaint.StalkerMaint = Nothing
@@ -63,7 +62,7 @@ Public Class StartTests
             form.Close()
         Finally
             For Each folder In {"cop", "cs", "soc"}
-                IO.File.Move("c:/saves/" & folder & "/user.bak", "c:/saves/" & folder & "/user.ltx")
+                IO.File.Move(Drive & "/saves/" & folder & "/user.bak", Drive & "/saves/" & folder & "/user.ltx")
             Next
         End Try
     End Sub
