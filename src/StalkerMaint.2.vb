@@ -118,12 +118,12 @@ Partial Public Class StalkerMaint
                        Environment.NewLine & _
                        verInfo.szCSDVersion
 
-                    Select Case CInt(Len(verInfo))
+                    Select Case verInfo.dwMinorVersion
                         Case 0
                             sRetVal = "Windows 95 " & ServicePack
                         Case 10
                             sRetVal = "Windows 98 " & ServicePack
-                        Case 9
+                        Case 90
                             sRetVal = "Windows ME " & ServicePack
                     End Select
                 Case Else
@@ -203,7 +203,7 @@ Partial Public Class StalkerMaint
                         Case 6
 
                             If verInfoEx.wProductType = 1 Then
-                                If (verInfoEx.wSuiteMask And &H200) = &H200 Then
+                                If (verInfoEx.wSuiteMask And &H200) = &H200 And verInfoEx.dwMinorVersion = 0 Then
                                     sRetVal = "Windows Vista (Home Premium, Home Basic, or Home Ultimate) Edition "
                                 ElseIf verInfoEx.dwMinorVersion = 0 Then
                                     sRetVal = "Windows Vista (Enterprize or Business) " & ServicePack
@@ -213,7 +213,7 @@ Partial Public Class StalkerMaint
                                     ServicePack = Replace(Trim(ServicePack), "(0.0)", "")
                                     sRetVal = "Windows 7 " & ServicePack
                                 Else
-                                    sRetVal = "Microsoft Windows Server 2008 R2 " & ServicePack
+                                    sRetVal = "Windows 8 " & ServicePack
                                 End If
                             Else
                                 sRetVal = "Windows Server (Longhorn) " & ServicePack

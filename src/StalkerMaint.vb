@@ -156,7 +156,7 @@ Partial Public Class StalkerMaint
     Dim oPnodelastrightsoc As TreeNode
 
     Private Declare Function GetVersionAdv Lib "kernel32" Alias _
-        "GetVersion" (ByRef lpVersionInformation As OSVERSIONINFO) As Integer
+        "GetVersionEx" (ByRef lpVersionInformation As OSVERSIONINFO) As Integer
     ''' <summary>
     ''' GetVersionEx only fills the structure if its size field is set to the structure's byte
     ''' length before the call. It returns zero on failure. Without a compatibility manifest,

@@ -7,6 +7,8 @@ Public Class StartTests
         Dim form = MainForm.Start()
         Dim v = Environment.OSVersion.Version
         Assert.Contains("v" & v.Major & "." & v.Minor & "." & v.Build, form.OS.Text)
+        ' The stand-in reports a workstation, whatever its version.
+        Assert.DoesNotContain("Server", form.OS.Text)
         Assert.EndsWith(Environment.UserName, form.Names.Text)
         Assert.StartsWith("Note:", form.Warning.Text)
         For Each tab In Tabs(form)
