@@ -91,27 +91,31 @@ Public Class ShortCuts
         If (StalkerMaint.bFoundCS And StalkerMaint.bUseCS) Then
             Dim IsShortcutPresentResponse As Boolean = IsShortcutPresent("S.T.A.L.K.E.R. - Clear Sky.lnk")
             If (IsShortcutPresentResponse) Then
-                ' The old file is deleted first because CreateShortcut on an existing path opens
-                ' that shortcut with its saved fields, so arguments from an earlier run would
-                ' survive when a box is now unchecked.
-                IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Clear Sky.lnk")
-                oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Clear Sky.lnk")
-                ' The target sits in the bin subfolder, but the working folder stays the install
-                ' root.
-                oLink.TargetPath = Trim(StalkerMaint.lblFoundCS.Text) & "\bin\xrEngine.exe"
-                oLink.WindowStyle = 3
-                If (cbNoPrefetch.Checked) Then
-                    oLink.Arguments = "-noprefetch"
-                End If
-                If (cbNoShadows.Checked) Then
-                    ' With both boxes checked Arguments becomes "-noprefetch -noshadows"; with
-                    ' only noshadows checked it is " -noshadows", with a leading space.
-                    oLink.Arguments = oLink.Arguments & " -noshadows"
-                End If
-                oLink.Description = "Shortcut created by StalkerMaint."
-                oLink.WorkingDirectory = Trim(StalkerMaint.lblFoundCS.Text)
-                oLink.IconLocation = Trim(StalkerMaint.lblFoundCS.Text) & "\stalker_cs.ico"
-                oLink.Save()
+                Try
+                    ' The old file is deleted first because CreateShortcut on an existing path opens
+                    ' that shortcut with its saved fields, so arguments from an earlier run would
+                    ' survive when a box is now unchecked.
+                    IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Clear Sky.lnk")
+                    oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Clear Sky.lnk")
+                    ' The target sits in the bin subfolder, but the working folder stays the install
+                    ' root.
+                    oLink.TargetPath = Trim(StalkerMaint.lblFoundCS.Text) & "\bin\xrEngine.exe"
+                    oLink.WindowStyle = 3
+                    If (cbNoPrefetch.Checked) Then
+                        oLink.Arguments = "-noprefetch"
+                    End If
+                    If (cbNoShadows.Checked) Then
+                        ' With both boxes checked Arguments becomes "-noprefetch -noshadows"; with
+                        ' only noshadows checked it is " -noshadows", with a leading space.
+                        oLink.Arguments = oLink.Arguments & " -noshadows"
+                    End If
+                    oLink.Description = "Shortcut created by StalkerMaint."
+                    oLink.WorkingDirectory = Trim(StalkerMaint.lblFoundCS.Text)
+                    oLink.IconLocation = Trim(StalkerMaint.lblFoundCS.Text) & "\stalker_cs.ico"
+                    oLink.Save()
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message.ToLower)
+                End Try
             Else
                 Try
                     oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Clear Sky.lnk")
@@ -135,25 +139,29 @@ Public Class ShortCuts
         If (StalkerMaint.bFoundSoC And StalkerMaint.bUseSoC) Then
             Dim IsShortcutPresentResponse As Boolean = IsShortcutPresent("S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
             If (IsShortcutPresentResponse) Then
-                IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
-                oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
-                oLink.TargetPath = Trim(StalkerMaint.lblFoundSoC.Text) & "\bin\XR_3DA.exe"
-                oLink.WindowStyle = 3
-                If (cbNoPrefetch.Checked) Then
-                    oLink.Arguments = "-noprefetch"
-                End If
-                If (cbNoIntro.Checked) Then
-                    ' With all three boxes checked Arguments becomes "-noprefetch -nointro
-                    ' -noshadows".
-                    oLink.Arguments = oLink.Arguments & " -nointro"
-                End If
-                If (cbNoShadows.Checked) Then
-                    oLink.Arguments = oLink.Arguments & " -noshadows"
-                End If
-                oLink.Description = "Shortcut created by StalkerMaint."
-                oLink.WorkingDirectory = Trim(StalkerMaint.lblFoundSoC.Text)
-                oLink.IconLocation = Trim(StalkerMaint.lblFoundSoC.Text) & "\stalker.ico"
-                oLink.Save()
+                Try
+                    IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
+                    oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
+                    oLink.TargetPath = Trim(StalkerMaint.lblFoundSoC.Text) & "\bin\XR_3DA.exe"
+                    oLink.WindowStyle = 3
+                    If (cbNoPrefetch.Checked) Then
+                        oLink.Arguments = "-noprefetch"
+                    End If
+                    If (cbNoIntro.Checked) Then
+                        ' With all three boxes checked Arguments becomes "-noprefetch -nointro
+                        ' -noshadows".
+                        oLink.Arguments = oLink.Arguments & " -nointro"
+                    End If
+                    If (cbNoShadows.Checked) Then
+                        oLink.Arguments = oLink.Arguments & " -noshadows"
+                    End If
+                    oLink.Description = "Shortcut created by StalkerMaint."
+                    oLink.WorkingDirectory = Trim(StalkerMaint.lblFoundSoC.Text)
+                    oLink.IconLocation = Trim(StalkerMaint.lblFoundSoC.Text) & "\stalker.ico"
+                    oLink.Save()
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message.ToLower)
+                End Try
             Else
                 Try
                     oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")

@@ -36,4 +36,38 @@ Public Class ShortCutTests
         form.Close()
     End Sub
 
+    <Fact>
+    Public Sub AShortcutThatCannotBeReplacedIsReportedAndTheWindowStillCloses()
+        Dim form = MainForm.Start()
+        Dim desktop = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "Desktop")
+        For Each tab In Tabs(form)
+            tab.Choose()
+            Raise(tab.ShortCut, "Click")
+            Raise(Application.OpenForms.OfType(Of Global.StalkerMaint.ShortCuts).Single.btnCreateUpdate, "Click")
+        Next
+        ' Each edition's shortcut is now on the desktop; made immutable, it can be neither deleted
+        ' nor written, even by root.
+        Dim links = Directory.GetFiles(desktop, "*.lnk")
+        Dim saved = links.Select(Function(l) File.ReadAllText(l)).ToArray
+        For Each link In links
+            Diagnostics.Process.Start("chattr", "+i """ & link & """").WaitForExit()
+        Next
+        Try
+            For Each tab In Tabs(form)
+                tab.Choose()
+                Raise(tab.ShortCut, "Click")
+                Dim window = Application.OpenForms.OfType(Of Global.StalkerMaint.ShortCuts).Single
+                Dim answered = Answering(Sub() Raise(window.btnCreateUpdate, "Click"))
+                Assert.Equal("MessageBoxForm", answered.Single.GetType.Name)
+                Assert.True(window.IsDisposed)
+            Next
+            Assert.Equal(saved, links.Select(Function(l) File.ReadAllText(l)))
+        Finally
+            For Each link In links
+                Diagnostics.Process.Start("chattr", "-i """ & link & """").WaitForExit()
+            Next
+        End Try
+        form.Close()
+    End Sub
+
 End Class
