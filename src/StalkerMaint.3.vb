@@ -163,12 +163,12 @@ Partial Public Class StalkerMaint
     End Sub
 
     Private Sub FileSaveFSGame(ByVal sFileName As String, ByVal oTree As TreeView)
-        ' The file is overwritten, not appended, and written as ASCII, so any non-ASCII character
-        ' in a node is saved as "?".
+        ' The file is overwritten, not appended, and written in the system's code page, which the
+        ' loaders read.
         Try
 
             ' Create an instance of StreamWriter to write text to a file.
-            Dim sw As New StreamWriter(Trim(sFileName), False, System.Text.Encoding.ASCII)
+            Dim sw As New StreamWriter(Trim(sFileName), False, System.Text.Encoding.Default)
 
             ' Add speaker nodes to the file.
             Dim speakerNode As TreeNode
@@ -207,7 +207,7 @@ Partial Public Class StalkerMaint
         Try
 
             ' Create an instance of StreamWriter to write text to a file.
-            Dim sw As New StreamWriter(Trim(sFileName), False, System.Text.Encoding.ASCII)
+            Dim sw As New StreamWriter(Trim(sFileName), False, System.Text.Encoding.Default)
 
             ' Add speaker nodes to the file.
             Dim speakerNode As TreeNode
@@ -379,11 +379,12 @@ Partial Public Class StalkerMaint
 
         'load file into our treeListView control - tv
         Dim line As String
+        Dim sr As StreamReader = Nothing
         Try
             Dim catalogFontBold As System.Drawing.Font = New Font(Me.Font.FontFamily, 8, FontStyle.Regular)
 
             ' Open the file to read from.
-            Dim sr As New StreamReader(Trim(sFileName), System.Text.Encoding.ASCII)
+            sr = New StreamReader(Trim(sFileName), System.Text.Encoding.Default)
 
             line = sr.ReadLine()
 
@@ -407,13 +408,12 @@ Partial Public Class StalkerMaint
                     If sLeftRight = "L" Then
                         ' Only the left-hand file sets the save-files path. The value is the third
                         ' "|" field after "=", and it is kept only if it holds ":". A matching
-                        ' line with no "=" or fewer than three fields throws, and the catch below
-                        ' ends the whole load, keeping the lines read so far.
+                        ' line with no "=" or fewer than three fields sets no path.
                         iPos = InStr(LCase(Trim(line)), "$app_data_root$", CompareMethod.Text)
-                        If iPos > 0 Then
+                        If iPos > 0 And InStr(line, "=") > 0 Then
                             sArray = Split((Trim(line)), "=", -1, CompareMethod.Text)
                             sArray2 = Split((Trim(sArray(1))), "|", -1, CompareMethod.Text)
-                            iPos = InStr((Trim(sArray2(2))), ":", CompareMethod.Text)
+                            If UBound(sArray2) < 2 Then iPos = 0 Else iPos = InStr((Trim(sArray2(2))), ":", CompareMethod.Text)
                             If iPos > 0 Then
                                 sSaveFilesPath = Trim(sArray2(2))
                             End If
@@ -456,11 +456,11 @@ Partial Public Class StalkerMaint
                         lbRight.Items.Add(line)
                     End If
 
-                    If tvLeft.Nodes.Count = 1 Then
+                    If sLeftRight = "L" And tvLeft.Nodes.Count = 1 Then
                         oPnodefirstleft = objTreeNode
                     End If
 
-                    If tvRight.Nodes.Count = 1 Then
+                    If sLeftRight = "R" And tvRight.Nodes.Count = 1 Then
                         oPnodefirstright = objTreeNode
                     End If
 
@@ -483,12 +483,11 @@ Partial Public Class StalkerMaint
 
             Loop
 
-            ' Close the file
-            sr.Close()
-
         Catch e2 As Exception
             MessageBox.Show("Error: " & e2.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            ' Close the file, after an error too
+            If sr IsNot Nothing Then sr.Close()
 
         End Try
 

@@ -128,12 +128,13 @@ Partial Public Class StalkerMaint
 
     Private Sub FileLoadCS(ByVal sFileName As String, ByVal sLeftRight as String)
 
+        Dim oSr As StreamReader = Nothing
         Try
              Dim oFontBold As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
             Dim sTemp As string
 
-            ' ASCII decoding reads any byte above 127 as "?".
-            Dim oSr As StreamReader = New StreamReader(Trim(sFileName), System.Text.Encoding.ASCII)
+            ' Read in the system's code page, so a non-ASCII folder name keeps its letters.
+            oSr = New StreamReader(Trim(sFileName), System.Text.Encoding.Default)
             sTemp = oSr.ReadLine()
             Do While (sTemp IsNot Nothing)
 
@@ -159,10 +160,10 @@ Partial Public Class StalkerMaint
 
                     If sLeftRight = "L" then 
                         iPos = InStr(LCase(Trim(sTemp)),"$app_data_root$",CompareMethod.Text)
-                        If iPos > 0 Then 
+                        If iPos > 0 And InStr(sTemp, "=") > 0 Then 
                             sArray = Split(Trim(sTemp),"=",-1,CompareMethod.Text)  
                             sArray2 = Split(Trim(sArray(1)),"|",-1,CompareMethod.Text)
-                            iPos = InStr(Trim(sArray2(2)),":",CompareMethod.Text)
+                            If UBound(sArray2) < 2 Then iPos = 0 Else iPos = InStr(Trim(sArray2(2)),":",CompareMethod.Text)
                             If iPos > 0 Then 
                                 sSaveFilesPathCS = Trim(sArray2(2))
                             End If
@@ -206,10 +207,9 @@ Partial Public Class StalkerMaint
                         lbRightCS.Items.Add(sTemp)
                     End If
 
-                    ' These checks read the tree counts, not sLeftRight, so they fire whenever
-                    ' that tree holds exactly one node.
-                    If tvLeftCS.Nodes.Count = 1 Then oPnodefirstleftcs = oPnode
-                    If tvRightCS.Nodes.Count = 1 Then oPnodefirstrightcs = oPnode
+                    ' The first node loaded on this side is kept, to be selected at the end.
+                    If sLeftRight = "L" And tvLeftCS.Nodes.Count = 1 Then oPnodefirstleftcs = oPnode
+                    If sLeftRight = "R" And tvRightCS.Nodes.Count = 1 Then oPnodefirstrightcs = oPnode
 
                     If sLeftRight = "L" Then oPnodelastleftcs = oPnode
                     If sLeftRight = "R" Then oPnodelastrightcs = oPnode
@@ -223,13 +223,12 @@ Partial Public Class StalkerMaint
 
             Loop
 
-            oSr.Close()
-
         Catch se As Exception
 
             MessageBox.Show("Error: " & se.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Finally
+            If oSr IsNot Nothing Then oSr.Close()
         End Try
 
         'scroll tree to the beginning

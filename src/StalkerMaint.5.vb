@@ -16,14 +16,15 @@ Partial Public Class StalkerMaint
 #Region "File Actions - SOC"
 
     ''' <summary>
-    ''' Reads the file as ASCII and adds one tree node and one list item per line to the side given
-    ''' by "L" or "R".
+    ''' Reads the file in the system's code page and adds one tree node and one list item per
+    ''' line to the side given by "L" or "R".
     ''' </summary>
     Private Sub FileLoadSOC(ByVal sFileName As String, ByVal sLeftRight As String)
+        Dim oFileReader As System.IO.StreamReader = Nothing
         Try
             Dim oFont As New Font(Font.FontFamily, 8, FontStyle.Regular)
             Dim sInputLine As String
-            Dim oFileReader As New System.IO.StreamReader((Trim(sFileName)), System.Text.Encoding.ASCII)
+            oFileReader = New System.IO.StreamReader((Trim(sFileName)), System.Text.Encoding.Default)
             sInputLine = oFileReader.ReadLine
             Do While Not sInputLine Is Nothing
                 If Not IsNothing(sInputLine) Then
@@ -44,15 +45,15 @@ Partial Public Class StalkerMaint
                         ' Only the left file is scanned for the save path. The last matching line
                         ' wins, and the path stays Nothing if no line matches.
                         iPos = InStr(LCase(Trim(sInputLine)), "$app_data_root$", CompareMethod.Text)
-                        If iPos > 0 Then
+                        If iPos > 0 And InStr(sInputLine, "=") > 0 Then
                             ' The path is taken before the line is lowercased, so its case is
                             ' kept. For "$app_data_root$ = a | b | d:\saves\", the third "|" field
                             ' after "=" gives "d:\saves\".
                             sArray = Split(Trim(sInputLine), "=", -1, CompareMethod.Text)
                             sArray2 = Split(Trim(sArray(1)), "|", -1, CompareMethod.Text)
                             ' The field is only accepted if it contains ":", as a drive-qualified
-                            ' path does.
-                            iPos = InStr(Trim(sArray2(2)), ":", CompareMethod.Text)
+                            ' path does; a line with fewer than three fields sets no path.
+                            If UBound(sArray2) < 2 Then iPos = 0 Else iPos = InStr(Trim(sArray2(2)), ":", CompareMethod.Text)
                             If iPos > 0 Then
                                 sSaveFilesPathSOC = Trim(sArray2(2))
                             End If
@@ -87,10 +88,10 @@ Partial Public Class StalkerMaint
                     If sLeftRight = "R" Then
                         Me.lbRightSOC.Items.Add(sInputLine)
                     End If
-                    If Me.tvLeftSOC.Nodes.Count = 1 Then
+                    If sLeftRight = "L" And Me.tvLeftSOC.Nodes.Count = 1 Then
                         oPnodefirstleftsoc = oTN
                     End If
-                    If Me.tvRightSOC.Nodes.Count = 1 Then
+                    If sLeftRight = "R" And Me.tvRightSOC.Nodes.Count = 1 Then
                         oPnodefirstrightsoc = oTN
                     End If
                     If sLeftRight = "L" Then
@@ -103,11 +104,11 @@ Partial Public Class StalkerMaint
                 sInputLine = oFileReader.ReadLine
                 If IsNothing(sInputLine) Then Exit Do
             Loop
-            oFileReader.Close()
         Catch oException As Exception
             MessageBox.Show("Error: " & oException.ToString, "Error", MessageBoxButtons.OK, _
             MessageBoxIcon.Error)
         Finally
+            If oFileReader IsNot Nothing Then oFileReader.Close()
         End Try
         ' This runs even after a read error, and selects whatever nodes were loaded. Because the
         ' first node is assigned last, it ends up selected.
