@@ -611,7 +611,7 @@ Partial Public Class StalkerMaint
 
     Private Sub tvLeft_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvLeft.KeyUp
         ' Delete removes the selected line at once; Undo is the only way back.
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete And tvLeft.SelectedNode IsNot Nothing Then
             EditNodesCOP("Delete", tbInput, "L")
         End If
     End Sub
@@ -627,7 +627,7 @@ Partial Public Class StalkerMaint
     End Sub
 
     Private Sub tvRight_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvRight.KeyUp
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete And tvRight.SelectedNode IsNot Nothing Then
             EditNodesCOP("Delete", tbInputRight, "R")
         End If
     End Sub

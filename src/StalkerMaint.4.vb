@@ -348,7 +348,7 @@ Partial Public Class StalkerMaint
     End Sub
 
     Private Sub tvLeftCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tvLeftCS.KeyUp
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete And tvLeftCS.SelectedNode IsNot Nothing Then
             ' The shared tbInput is passed only to fill the argument; Delete ignores its text.
             EditNodesCS("Delete", tbInput, "L")
         End If
@@ -364,7 +364,7 @@ Partial Public Class StalkerMaint
     End Sub
 
     Private Sub tvRightCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tvRightCS.KeyUp
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete And tvRightCS.SelectedNode IsNot Nothing Then
             EditNodesCS("Delete", tbInput, "R")
         End If
     End Sub

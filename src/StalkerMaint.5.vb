@@ -219,7 +219,7 @@ Partial Public Class StalkerMaint
     End Sub
 
     Private Sub tvLeftSOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvLeftSOC.KeyUp
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete And Me.tvLeftSOC.SelectedNode IsNot Nothing Then
             ' Delete needs no text, so the shared tbInput is passed only to satisfy the signature,
             ' and it is cleared and hidden afterwards.
             EditNodesSOC("Delete", Me.tbInput, "L")
@@ -235,7 +235,7 @@ Partial Public Class StalkerMaint
     End Sub
 
     Private Sub tvRightSOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvRightSOC.KeyUp
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete And Me.tvRightSOC.SelectedNode IsNot Nothing Then
             EditNodesSOC("Delete", Me.tbInput, "R")
         End If
     End Sub
