@@ -10,8 +10,8 @@ Partial Public Class StalkerMaint
 
         'Find where cop is/ at not
 
+        Dim regCop As Microsoft.Win32.RegistryKey = Nothing
         Try
-            Dim regCop As Microsoft.Win32.RegistryKey
             Dim cInstallPath As Object
             Dim cInstallVers As Object
             Dim cInstallCDKEY As Object
@@ -31,7 +31,6 @@ Partial Public Class StalkerMaint
             lblVersionCOP.Text = "Version: " + Trim(cInstallVers.ToString)
             lblKeyCOP.Text = "Key: " + Trim(cInstallCDKEY.ToString)
             lblUserNameCOP.Text = "User name: " + Trim(cInstallUserName.ToString)
-            regCop.Close()
 
             bFoundCoP = True
         Catch ex As Exception
@@ -53,11 +52,12 @@ Partial Public Class StalkerMaint
             tvLeft.Enabled = False
             tvRight.Enabled = False
         Finally
+            If regCop IsNot Nothing Then regCop.Close()
         End Try
 
         'Find where soc is/ at not
+        Dim regSOC As Microsoft.Win32.RegistryKey = Nothing
         Try
-            Dim regSOC As Microsoft.Win32.RegistryKey
             Dim sInstallPath As Object
             Dim sInstallVers As Object
             Dim sInstallCDKEY As Object
@@ -74,7 +74,6 @@ Partial Public Class StalkerMaint
             lblVersionSOC.Text = "Version: " + Trim(sInstallVers.ToString)
             lblKeySOC.Text = "Key: " + Trim(sInstallCDKEY.ToString)
             lblUserNameSOC.Text = "User name: " + Trim(sInstallUserName.ToString)
-            regSOC.Close()
 
             bFoundSoC = True
         Catch ex As Exception
@@ -92,12 +91,13 @@ Partial Public Class StalkerMaint
             tvLeftSOC.Enabled = False
             tvRightSOC.Enabled = False
         Finally
+            If regSOC IsNot Nothing Then regSOC.Close()
         End Try
 
         'Find where SoC:CS is/ at not
 
+        Dim regCS As Microsoft.Win32.RegistryKey = Nothing
         Try
-            Dim regCS As Microsoft.Win32.RegistryKey
             Dim cInstallPath As Object
             Dim cInstallVers As Object
             Dim cInstallCDKEY As Object
@@ -114,7 +114,6 @@ Partial Public Class StalkerMaint
             lblVersionCS.Text = "Version: " + Trim(cInstallVers.ToString)
             lblKeyCS.Text = "Key: " + Trim(cInstallCDKEY.ToString)
             lblUserNameCS.Text = "User name: " + Trim(cInstallUserName.ToString)
-            regCS.Close()
 
             bFoundCS = True
         Catch ex As Exception
@@ -132,6 +131,7 @@ Partial Public Class StalkerMaint
             tvLeftCS.Enabled = False
             tvRightCS.Enabled = False
         Finally
+            If regCS IsNot Nothing Then regCS.Close()
         End Try
     End Sub
 
