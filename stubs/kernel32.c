@@ -7,7 +7,7 @@
 #include <string.h>
 #include <sys/utsname.h>
 
-/* The OSVERSIONINFOEX layout declared in StalkerMaint.5.vb (ANSI, 156 bytes). */
+/* The OSVERSIONINFOEX layout declared in StalkerMaint.SoC.vb (ANSI, 156 bytes). */
 typedef struct {
     int dwOSVersionInfoSize, dwMajorVersion, dwMinorVersion, dwBuildNumber, dwPlatformId;
     char szCSDVersion[128];
