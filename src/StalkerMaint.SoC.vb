@@ -1,18 +1,6 @@
 Partial Public Class StalkerMaint
     Inherits System.Windows.Forms.Form
 
-#Region "Private Declarations - SOC"
-
-#End Region
-
-#Region "Public Shared - SOC"
-
-#End Region
-
-#Region "Controls - SOC"
-
-#End Region
-
 #Region "File Actions - SOC"
 
     ''' <summary>
