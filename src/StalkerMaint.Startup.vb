@@ -137,35 +137,33 @@ Partial Public Class StalkerMaint
                        verInfoEx.szCSDVersion & " (" & verInfoEx.wServicePackMajor & "." & verInfoEx.wServicePackMinor & ")"
 
                     Select Case verInfoEx.dwMajorVersion
-                        Case 4
+                        Case OSMajorVersion.VER_OS_NT4
                             sRetVal = "Windows NT 4 " & ServicePack
-                        Case 5
+                        Case OSMajorVersion.VER_OS_2K_XP_2K3
                             Select Case verInfoEx.dwMinorVersion
                                 Case 0
-                                    ' In this mapping, product type 1 is treated as a workstation,
-                                    ' 3 as a server and 2 as a domain controller.
                                     Select Case verInfoEx.wProductType
-                                        Case 1
+                                        Case WinPlatform.VER_NT_WORKSTATION
                                             sRetVal = "Windows 2000 Pro " & ServicePack
-                                        Case 3
+                                        Case WinPlatform.VER_NT_SERVER
                                             ' The suite bits are tested in a fixed order and the
                                             ' first match wins, so a mask with several bits set
                                             ' reports the earliest one.
-                                            If (verInfoEx.wSuiteMask And &H80) = &H80 Then
+                                            If (verInfoEx.wSuiteMask And WinSuiteMask.VER_SUITE_DATACENTER) = WinSuiteMask.VER_SUITE_DATACENTER Then
                                                 sRetVal = "Windows 2000 Datacenter Server " & ServicePack
-                                            ElseIf (verInfoEx.wSuiteMask And &H2) = &H2 Then
+                                            ElseIf (verInfoEx.wSuiteMask And WinSuiteMask.VER_SUITE_ENTERPRISE) = WinSuiteMask.VER_SUITE_ENTERPRISE Then
                                                 sRetVal = "Windows 2000 Advanced Server " & ServicePack
-                                            ElseIf (verInfoEx.wSuiteMask And &H1) = &H1 Then
+                                            ElseIf (verInfoEx.wSuiteMask And WinSuiteMask.VER_SUITE_SMALLBUSINESS) = WinSuiteMask.VER_SUITE_SMALLBUSINESS Then
                                                 sRetVal = "Windows 2000 Small Business Server " & ServicePack
                                             Else
                                                 sRetVal = "Windows 2000 Server " & ServicePack
                                             End If
-                                        Case 2
-                                            If (verInfoEx.wSuiteMask And &H80) = &H80 Then
+                                        Case WinPlatform.VER_NT_DOMAIN_CONTROLLER
+                                            If (verInfoEx.wSuiteMask And WinSuiteMask.VER_SUITE_DATACENTER) = WinSuiteMask.VER_SUITE_DATACENTER Then
                                                 sRetVal = "Windows 2000 Datacenter Server Domain Controller " & ServicePack
-                                            ElseIf (verInfoEx.wSuiteMask And &H2) = &H2 Then
+                                            ElseIf (verInfoEx.wSuiteMask And WinSuiteMask.VER_SUITE_ENTERPRISE) = WinSuiteMask.VER_SUITE_ENTERPRISE Then
                                                 sRetVal = "Windows 2000 Advanced Server Domain Controller " & ServicePack
-                                            ElseIf (verInfoEx.wSuiteMask And &H1) = &H1 Then
+                                            ElseIf (verInfoEx.wSuiteMask And WinSuiteMask.VER_SUITE_SMALLBUSINESS) = WinSuiteMask.VER_SUITE_SMALLBUSINESS Then
                                                 sRetVal = "Windows 2000 Small Business Server Domain Controller " & ServicePack
                                             Else
                                                 sRetVal = "Windows 2000 Server Domain Controller " & ServicePack
@@ -173,16 +171,16 @@ Partial Public Class StalkerMaint
                                     End Select
 
                                 Case 1
-                                    If (verInfoEx.wSuiteMask And &H200) = &H200 Then
+                                    If (verInfoEx.wSuiteMask And WinSuiteMask.VER_SUITE_PERSONAL) = WinSuiteMask.VER_SUITE_PERSONAL Then
                                         sRetVal = "Windows XP Home Edition " & ServicePack
                                     Else
                                         sRetVal = "Windows XP Professional Edition " & ServicePack
                                     End If
                                 Case 2
                                     Select Case verInfoEx.wProductType
-                                        Case 1
+                                        Case WinPlatform.VER_NT_WORKSTATION
                                             sRetVal = "Windows XP Professional x64 Edition " & ServicePack
-                                        Case 3
+                                        Case WinPlatform.VER_NT_SERVER
                                             ' Plain and R2 releases share the same version numbers
                                             ' and are told apart only by this system metric.
                                             If GetSystemMetrics(SM_SERVERR2) = 1 Then
@@ -190,7 +188,7 @@ Partial Public Class StalkerMaint
                                             Else
                                                 sRetVal = "Windows Server 2003 " & ServicePack
                                             End If
-                                        Case 2
+                                        Case WinPlatform.VER_NT_DOMAIN_CONTROLLER
                                             If GetSystemMetrics(SM_SERVERR2) = 1 Then
                                                 sRetVal = "Windows Server 2003 R2 Domain Controller " & ServicePack
                                             Else
@@ -200,10 +198,10 @@ Partial Public Class StalkerMaint
                                     End Select
                             End Select
 
-                        Case 6
+                        Case OSMajorVersion.VER_OS_VISTA_LONGHORN
 
-                            If verInfoEx.wProductType = 1 Then
-                                If (verInfoEx.wSuiteMask And &H200) = &H200 And verInfoEx.dwMinorVersion = 0 Then
+                            If verInfoEx.wProductType = WinPlatform.VER_NT_WORKSTATION Then
+                                If (verInfoEx.wSuiteMask And WinSuiteMask.VER_SUITE_PERSONAL) = WinSuiteMask.VER_SUITE_PERSONAL And verInfoEx.dwMinorVersion = 0 Then
                                     sRetVal = "Windows Vista (Home Premium, Home Basic, or Home Ultimate) Edition "
                                 ElseIf verInfoEx.dwMinorVersion = 0 Then
                                     sRetVal = "Windows Vista (Enterprize or Business) " & ServicePack
