@@ -58,8 +58,7 @@ Public Class ShortCuts
         Dim oShell As New WshShellClass
         ' Each selected edition gets its own shortcut, so one click can write up to three files.
         If (StalkerMaint.bFoundCoP And StalkerMaint.bUseCoP) Then
-            Dim IsShortcutPresentResponse As Boolean = IsShortcutPresent("S.T.A.L.K.E.R. - Call of Pripyat.lnk")
-            If (IsShortcutPresentResponse) Then
+            If IsShortcutPresent("S.T.A.L.K.E.R. - Call of Pripyat.lnk") Then
                 Try
                     IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Call of Pripyat.lnk")
                     oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Call of Pripyat.lnk")
@@ -89,8 +88,7 @@ Public Class ShortCuts
             End If
         End If
         If (StalkerMaint.bFoundCS And StalkerMaint.bUseCS) Then
-            Dim IsShortcutPresentResponse As Boolean = IsShortcutPresent("S.T.A.L.K.E.R. - Clear Sky.lnk")
-            If (IsShortcutPresentResponse) Then
+            If IsShortcutPresent("S.T.A.L.K.E.R. - Clear Sky.lnk") Then
                 Try
                     ' The old file is deleted first because CreateShortcut on an existing path opens
                     ' that shortcut with its saved fields, so arguments from an earlier run would
@@ -137,8 +135,7 @@ Public Class ShortCuts
             End If
         End If
         If (StalkerMaint.bFoundSoC And StalkerMaint.bUseSoC) Then
-            Dim IsShortcutPresentResponse As Boolean = IsShortcutPresent("S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
-            If (IsShortcutPresentResponse) Then
+            If IsShortcutPresent("S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk") Then
                 Try
                     IO.File.Delete(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")
                     oLink = oShell.CreateShortcut(sDesktop & "S.T.A.L.K.E.R. - Shadow of Chernobyl.lnk")

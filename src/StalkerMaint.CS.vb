@@ -130,7 +130,6 @@ Partial Public Class StalkerMaint
 
         Dim oSr As StreamReader = Nothing
         Try
-             Dim oFontBold As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
             Dim sTemp As string
 
             ' Read in the system's code page, so a non-ASCII folder name keeps its letters.

@@ -381,8 +381,6 @@ Partial Public Class StalkerMaint
         Dim line As String
         Dim sr As StreamReader = Nothing
         Try
-            Dim catalogFontBold As System.Drawing.Font = New Font(Me.Font.FontFamily, 8, FontStyle.Regular)
-
             ' Open the file to read from.
             sr = New StreamReader(Trim(sFileName), System.Text.Encoding.Default)
 

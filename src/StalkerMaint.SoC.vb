@@ -10,7 +10,6 @@ Partial Public Class StalkerMaint
     Private Sub FileLoadSOC(ByVal sFileName As String, ByVal sLeftRight As String)
         Dim oFileReader As System.IO.StreamReader = Nothing
         Try
-            Dim oFont As New Font(Font.FontFamily, 8, FontStyle.Regular)
             Dim sInputLine As String
             oFileReader = New System.IO.StreamReader((Trim(sFileName)), System.Text.Encoding.Default)
             sInputLine = oFileReader.ReadLine

@@ -97,7 +97,6 @@ Partial Public Class StalkerMaint
         Dim iVer As Integer = 0
         Dim verInfo As OSVERSIONINFO = New OSVERSIONINFO
         Dim verInfoEx As OSVERSIONINFOEX = New OSVERSIONINFOEX
-        iVer = 0
         Dim ServicePack As String = String.Empty
 
         ' The size field must be set before the version call, because the Windows API uses it to
@@ -237,12 +236,10 @@ Partial Public Class StalkerMaint
 
     Private Function GetUserInfo() As String
         Dim sR As String = ""
-        Dim s As String = ""
         Dim id As System.Security.Principal.WindowsIdentity = _
           System.Security.Principal.WindowsIdentity.GetCurrent
 
         sR = " Computer && User Names: " & id.Name
-        s = Trim(sR)
         Return sR
 
     End Function
