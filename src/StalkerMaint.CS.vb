@@ -50,12 +50,12 @@ Partial Public Class StalkerMaint
        ' Undo drops every change and rebuilds from the list box, lowercased as at load time.
        tvLeftCS.Nodes.Clear()
 
-        Dim oFontBold As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
+        Dim oFont As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
 
        For i As Integer = 0 To lbLeftCS.Items.Count - 1
             ' Image index 0, selected image index 20.
             Dim oPnode As New TreeNode("",0,20)
-            oPnode.NodeFont = oFontBold 
+            oPnode.NodeFont = oFont 
             oPnode.Name = LCase(Trim(lbLeftCS.Items(i).ToString)) 
             oPnode.Tag = LCase(Trim(lbLeftCS.Items(i).ToString))
             oPnode.Text = LCase(Trim(lbLeftCS.Items(i).ToString))
@@ -93,11 +93,11 @@ Partial Public Class StalkerMaint
 
        tvRightCS.Nodes.Clear()
 
-         Dim oFontBold As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
+         Dim oFont As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
 
        For i As Integer = 0 To lbRightCS.Items.Count - 1
             Dim oPnode As New TreeNode("",0,20)
-            oPnode.NodeFont = oFontBold 
+            oPnode.NodeFont = oFont 
             oPnode.Name = LCase(Trim(lbRightCS.Items(i).ToString)) 
             oPnode.Tag = LCase(Trim(lbRightCS.Items(i).ToString))
             oPnode.Text = LCase(Trim(lbRightCS.Items(i).ToString))
@@ -244,10 +244,10 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub EditNodesCS(ByVal stringval As String, ByVal oTextbox as Textbox, byVal sLeftRight as String)
+    Private Sub EditNodesCS(ByVal sAction As String, ByVal oTextbox as Textbox, byVal sLeftRight as String)
 
         ' Delete is let through on an empty box because it never reads the text.
-        If oTextbox.Text.Length = 0 And stringval <> "Delete" Then
+        If oTextbox.Text.Length = 0 And sAction <> "Delete" Then
             MessageBox.Show ("Please enter valid data.")
             Exit Sub
         End If
@@ -258,7 +258,7 @@ Partial Public Class StalkerMaint
        Loop
 
         Try
-            Select stringval
+            Select sAction
                 ' Exit Sub still runs the Finally, so Add only hides and clears the box.
                 Case "Add"
                     Exit Sub
@@ -416,11 +416,11 @@ Partial Public Class StalkerMaint
 
        tvLeftSOC.Nodes.Clear()
 
-        Dim oFontBold As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
+        Dim oFont As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
 
        For i As Integer = 0 To lbLeftSOC.Items.Count - 1
             Dim oPnode As New TreeNode("",0,20)
-            oPnode.NodeFont = oFontBold 
+            oPnode.NodeFont = oFont 
             oPnode.Name = LCase(Trim(lbLeftSOC.Items(i).ToString)) 
             oPnode.Tag = LCase(Trim(lbLeftSOC.Items(i).ToString))
             oPnode.Text = LCase(Trim(lbLeftSOC.Items(i).ToString))
@@ -454,11 +454,11 @@ Partial Public Class StalkerMaint
 
        tvRightSOC.Nodes.Clear()
 
-         Dim oFontBold As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
+         Dim oFont As New System.Drawing.Font(Me.Font.FontFamily,8, FontStyle.Regular)
 
        For i As Integer = 0 To lbRightSOC.Items.Count - 1
             Dim oPnode As New TreeNode("",0,20)
-            oPnode.NodeFont = oFontBold 
+            oPnode.NodeFont = oFont 
             oPnode.Name = LCase(Trim(lbRightSOC.Items(i).ToString)) 
             oPnode.Tag = LCase(Trim(lbRightSOC.Items(i).ToString))
             oPnode.Text = LCase(Trim(lbRightSOC.Items(i).ToString))

@@ -170,27 +170,27 @@ Partial Public Class StalkerMaint
             ' Create an instance of StreamWriter to write text to a file.
             Dim sw As New StreamWriter(Trim(sFileName), False, System.Text.Encoding.Default)
 
-            ' Add speaker nodes to the file.
-            Dim speakerNode As TreeNode
-            Dim chapterNode As TreeNode
+            ' Write each line node to the file.
+            Dim lineNode As TreeNode
+            Dim childNode As TreeNode
 
             ' Top-level nodes are written even when blank, so empty lines from the loaded file
             ' survive. Blank child nodes are dropped. Nodes built by FileLoadCOP are all
             ' top-level.
-            For Each speakerNode In oTree.Nodes
+            For Each lineNode In oTree.Nodes
 
                 ' Write textual information to file.
-                sw.WriteLine(Trim(speakerNode.Text))
+                sw.WriteLine(Trim(lineNode.Text))
 
-                ' Loop through and write all chapter nodes in each speaker node.
-                For Each chapterNode In speakerNode.Nodes
-                    If Trim(chapterNode.Text).Length > 0 Then
-                        sw.WriteLine(Trim(chapterNode.Text))
+                ' Loop through and write all child nodes in each line node.
+                For Each childNode In lineNode.Nodes
+                    If Trim(childNode.Text).Length > 0 Then
+                        sw.WriteLine(Trim(childNode.Text))
                     End If
 
-                Next 'chapterNode
+                Next 'childNode
 
-            Next 'speakerNode
+            Next 'lineNode
 
             ' Close the file by calling the Close method.
             sw.Close()
@@ -209,25 +209,25 @@ Partial Public Class StalkerMaint
             ' Create an instance of StreamWriter to write text to a file.
             Dim sw As New StreamWriter(Trim(sFileName), False, System.Text.Encoding.Default)
 
-            ' Add speaker nodes to the file.
-            Dim speakerNode As TreeNode
-            Dim chapterNode As TreeNode
+            ' Write each line node to the file.
+            Dim lineNode As TreeNode
+            Dim childNode As TreeNode
 
             ' Same output rules as FileSaveFSGame.
-            For Each speakerNode In oTree.Nodes
+            For Each lineNode In oTree.Nodes
 
                 ' Write textual information to file.
-                sw.WriteLine(Trim(speakerNode.Text))
+                sw.WriteLine(Trim(lineNode.Text))
 
-                ' Loop through and write all chapter nodes in each speaker node.
-                For Each chapterNode In speakerNode.Nodes
-                    If Trim(chapterNode.Text).Length > 0 Then
-                        sw.WriteLine(Trim(chapterNode.Text))
+                ' Loop through and write all child nodes in each line node.
+                For Each childNode In lineNode.Nodes
+                    If Trim(childNode.Text).Length > 0 Then
+                        sw.WriteLine(Trim(childNode.Text))
                     End If
 
-                Next 'chapterNode
+                Next 'childNode
 
-            Next 'speakerNode
+            Next 'lineNode
 
             ' Close the file by calling the Close method.
             sw.Close()
@@ -239,7 +239,7 @@ Partial Public Class StalkerMaint
         End Try
     End Sub
 
-    Private Sub btnGotoCOP_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGotoCOP.Click
+    Private Sub btnGotoCOP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGotoCOP.Click
         Browses(lblFoundCoP.Text)
     End Sub
 
@@ -248,36 +248,36 @@ Partial Public Class StalkerMaint
         Browses(sSaveFilesPath)
     End Sub
 
-    Private Sub btnGamedataTrue_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGamedataTrue.Click
+    Private Sub btnGamedataTrue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGamedataTrue.Click
         If tvLeft.Nodes.Count = 0 Then
             Return
         End If
 
         Dim sArray() As String
 
-        For Each speakerNode As TreeNode In tvLeft.Nodes
+        For Each lineNode As TreeNode In tvLeft.Nodes
 
             ' InStr is 1-based and returns 0 when there is no match, so "> 1" skips lines without
             ' "gamedata" and also lines that start with it. Every matching line is painted yellow,
             ' whether or not its value changes.
-            iPos = InStr((Trim(speakerNode.Text)), "gamedata", CompareMethod.Text)
+            iPos = InStr((Trim(lineNode.Text)), "gamedata", CompareMethod.Text)
             If iPos > 1 Then
 
-                speakerNode.BackColor = Color.Yellow
+                lineNode.BackColor = Color.Yellow
 
                 'search and replace false 
-                iPos = InStr((Trim(speakerNode.Text)), "false", CompareMethod.Text)
+                iPos = InStr((Trim(lineNode.Text)), "false", CompareMethod.Text)
                 ' If "false" appears anywhere after the first character, every "false" in the line
                 ' becomes "true". Only otherwise is "true" looked for, so a line holding both
                 ' always flips to true.
                 If iPos > 1 Then
-                    speakerNode.Text = Replace(Trim(speakerNode.Text), "false", "true", 1, -1, CompareMethod.Text)
+                    lineNode.Text = Replace(Trim(lineNode.Text), "false", "true", 1, -1, CompareMethod.Text)
 
                 Else
                     
-                    sArray = Split(speakerNode.Text, "|", -1, CompareMethod.Text)
+                    sArray = Split(lineNode.Text, "|", -1, CompareMethod.Text)
                     'search and replace true
-                    iPos = InStr((Trim(speakerNode.Text)), "true", CompareMethod.Text)
+                    iPos = InStr((Trim(lineNode.Text)), "true", CompareMethod.Text)
                     If iPos > 1 Then
                         ' The check above scans the whole line, but only field 0 is rewritten. A
                         ' "true" that appears only in a later field leaves the value unchanged,
@@ -286,7 +286,7 @@ Partial Public Class StalkerMaint
                         ' The rebuild reads fields 0 to 3, so the line needs at least three "|"
                         ' separators, and fields after the fourth are not written back. Example:
                         ' "x gamedata true|b|c|d" becomes "x gamedata false | b | c | d".
-                        speakerNode.Text = Trim(sArray(0)) + " | " + Trim(sArray(1)) + " | " + Trim(sArray(2)) + " | " + Trim(sArray(3))
+                        lineNode.Text = Trim(sArray(0)) + " | " + Trim(sArray(1)) + " | " + Trim(sArray(2)) + " | " + Trim(sArray(3))
                     End If
                 End If
 
@@ -300,16 +300,16 @@ Partial Public Class StalkerMaint
     ''' holds the lines as loaded. Rebuilt nodes get no back colour, so edit and toggle marks
     ''' disappear.
     ''' </summary>
-    Private Sub btnUndoLeft_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUndoLeft.Click
+    Private Sub btnUndoLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUndoLeft.Click
         tbInput.Text = ""
         tbInput.Enabled = False
         tbInput.Visible = False
         tvLeft.Nodes.Clear()
-        Dim catalogFontBold As System.Drawing.Font = New Font(Me.Font.FontFamily, 8, FontStyle.Regular)
+        Dim oFont As System.Drawing.Font = New Font(Me.Font.FontFamily, 8, FontStyle.Regular)
         For sCount As Integer = 0 To lbLeft.Items.Count - 1
 
             Dim objTreeNode As New TreeNode("", 0, 20)
-            objTreeNode.NodeFont = catalogFontBold
+            objTreeNode.NodeFont = oFont
             objTreeNode.Name = LCase(Trim(lbLeft.Items.Item(sCount).ToString))
             objTreeNode.Tag = LCase(Trim(lbLeft.Items.Item(sCount).ToString))
             objTreeNode.Text = LCase(Trim(lbLeft.Items.Item(sCount).ToString))
@@ -318,7 +318,7 @@ Partial Public Class StalkerMaint
         Next
     End Sub
 
-    Private Sub btnSaveLeft_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveLeft.Click
+    Private Sub btnSaveLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveLeft.Click
         ' An empty tree returns before the dialog, so an empty file is never written from here.
         If tvLeft.Nodes.Count < 1 Then
             Return
@@ -338,16 +338,16 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub btnUndoRight_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUndoRight.Click
+    Private Sub btnUndoRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUndoRight.Click
         tbInputRight.Text = ""
         tbInputRight.Enabled = False
         tbInputRight.Visible = False
         tvRight.Nodes.Clear()
-        Dim catalogFontBold As System.Drawing.Font = New Font(Me.Font.FontFamily, 8, FontStyle.Regular)
+        Dim oFont As System.Drawing.Font = New Font(Me.Font.FontFamily, 8, FontStyle.Regular)
         For sCount As Integer = 0 To lbRight.Items.Count - 1
 
             Dim objTreeNode As New TreeNode("", 0, 20)
-            objTreeNode.NodeFont = catalogFontBold
+            objTreeNode.NodeFont = oFont
             objTreeNode.Name = LCase(Trim(lbRight.Items.Item(sCount).ToString))
             objTreeNode.Tag = LCase(Trim(lbRight.Items.Item(sCount).ToString))
             objTreeNode.Text = LCase(Trim(lbRight.Items.Item(sCount).ToString))
@@ -356,7 +356,7 @@ Partial Public Class StalkerMaint
         Next
     End Sub
 
-    Private Sub btnSaveRight_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveRight.Click
+    Private Sub btnSaveRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveRight.Click
         If tvRight.Nodes.Count < 1 Then
             Return
         End If
@@ -503,11 +503,11 @@ Partial Public Class StalkerMaint
 
     End Sub
 
-    Private Sub EditNodesCOP(ByVal stringval As String, ByVal oTextbox As TextBox, ByVal sLeftRight As String)
+    Private Sub EditNodesCOP(ByVal sAction As String, ByVal oTextbox As TextBox, ByVal sLeftRight As String)
 
         ' Delete ignores the text box. An empty box stops an edit before the Try, so the Finally
         ' does not run and the box stays visible.
-        If oTextbox.Text.Length = 0 And stringval <> "Delete" Then
+        If oTextbox.Text.Length = 0 And sAction <> "Delete" Then
             MessageBox.Show("Please enter valid data.")
             Return
         End If
@@ -520,7 +520,7 @@ Partial Public Class StalkerMaint
         Loop
 
         Try
-            Select Case stringval
+            Select Case sAction
                 Case "Add"
 
                 Case "Edit"
@@ -607,14 +607,14 @@ Partial Public Class StalkerMaint
         tbInput.Enabled = True
     End Sub
 
-    Private Sub tvLeft_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvLeft.KeyUp
+    Private Sub tvLeft_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvLeft.KeyUp
         ' Delete removes the selected line at once; Undo is the only way back.
         If e.KeyCode = Keys.Delete And tvLeft.SelectedNode IsNot Nothing Then
             EditNodesCOP("Delete", tbInput, "L")
         End If
     End Sub
 
-    Private Sub tvRight_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvRight.DoubleClick
+    Private Sub tvRight_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvRight.DoubleClick
         If tvRight.Nodes.Count = 0 Then
             Return
         End If
@@ -624,12 +624,12 @@ Partial Public Class StalkerMaint
         tbInputRight.Enabled = True
     End Sub
 
-    Private Sub tvRight_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvRight.KeyUp
+    Private Sub tvRight_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvRight.KeyUp
         If e.KeyCode = Keys.Delete And tvRight.SelectedNode IsNot Nothing Then
             EditNodesCOP("Delete", tbInputRight, "R")
         End If
     End Sub
-    Private Sub btnGotoCS_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGotoCS.Click
+    Private Sub btnGotoCS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGotoCS.Click
         Browses(lblFoundCS.Text)
     End Sub
 

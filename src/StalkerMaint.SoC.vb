@@ -113,10 +113,10 @@ Partial Public Class StalkerMaint
 
 #Region "Node Actions - SOC"
 
-    Private Sub EditNodesSOC(ByVal stringval As String, ByVal oTextbox As TextBox, ByVal sLeftRight As String)
+    Private Sub EditNodesSOC(ByVal sAction As String, ByVal oTextbox As TextBox, ByVal sLeftRight As String)
         ' The rejection exits before the Try, so the Finally does not run and the textbox stays
         ' open for correction.
-        If oTextbox.Text.Length = 0 And stringval <> "Delete" Then
+        If oTextbox.Text.Length = 0 And sAction <> "Delete" Then
             MessageBox.Show("Please enter valid data.")
             Exit Sub
         Else
@@ -127,7 +127,7 @@ Partial Public Class StalkerMaint
             Loop
         End If
         Try
-            Select Case stringval
+            Select Case sAction
                 Case "Add"
                     ' "Add" changes nothing, but the Finally still clears and hides the textbox.
                     Exit Sub
@@ -277,7 +277,7 @@ Partial Public Class StalkerMaint
         Public lpMinimumApplicationAddress As Integer
         Public lpMaximumApplicationAddress As Integer
         Public dwActiveProcessorMask As Integer
-        Public dwNumberOrfProcessors As Integer
+        Public dwNumberOfProcessors As Integer
         Public dwProcessorType As Integer
         Public dwAllocationGranularity As Integer
         Public dwReserved As Integer

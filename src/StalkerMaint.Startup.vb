@@ -250,35 +250,35 @@ Partial Public Class StalkerMaint
     ''' </summary>
     Private Sub AutoOpen()
         ClearAll()
-        Dim sSoCR As String = ""
-        Dim sUserRC As String = ""
+        Dim sFSGamePath As String = ""
+        Dim sUserPath As String = ""
         If bFoundCoP = True Then
-            sSoCR = Trim(lblFoundCoP.Text) & "\fsgame.ltx"
+            sFSGamePath = Trim(lblFoundCoP.Text) & "\fsgame.ltx"
             ' Collapses the doubled separator that appears when the folder already ends in a
             ' backslash. For example, "C:\Games\\fsgame.ltx" becomes "C:\Games\fsgame.ltx".
-            sSoCR = Replace(Trim(sSoCR), "\\", "\")
-            FileLoadCOP(Trim(sSoCR), "L")
-            sUserRC = Trim(sSaveFilesPath) & "\user.ltx"
-            sUserRC = Replace(Trim(sUserRC), "\\", "\")
-            FileLoadCOP(Trim(sUserRC), "R")
+            sFSGamePath = Replace(Trim(sFSGamePath), "\\", "\")
+            FileLoadCOP(Trim(sFSGamePath), "L")
+            sUserPath = Trim(sSaveFilesPath) & "\user.ltx"
+            sUserPath = Replace(Trim(sUserPath), "\\", "\")
+            FileLoadCOP(Trim(sUserPath), "R")
 
         End If
         If bFoundSoC = True Then
-            sSoCR = Trim(lblFoundSoC.Text) & "\fsgame.ltx"
-            sSoCR = Replace(Trim(sSoCR), "\\", "\")
-            FileLoadSOC(Trim(sSoCR), "L")
-            sUserRC = Trim(sSaveFilesPathSOC) & "\user.ltx"
-            sUserRC = Replace(Trim(sUserRC), "\\", "\")
-            FileLoadSOC(Trim(sUserRC), "R")
+            sFSGamePath = Trim(lblFoundSoC.Text) & "\fsgame.ltx"
+            sFSGamePath = Replace(Trim(sFSGamePath), "\\", "\")
+            FileLoadSOC(Trim(sFSGamePath), "L")
+            sUserPath = Trim(sSaveFilesPathSOC) & "\user.ltx"
+            sUserPath = Replace(Trim(sUserPath), "\\", "\")
+            FileLoadSOC(Trim(sUserPath), "R")
 
         End If
         If bFoundCS = True Then
-            sSoCR = Trim(lblFoundCS.Text) & "\fsgame.ltx"
-            sSoCR = Replace(Trim(sSoCR), "\\", "\")
-            FileLoadCS(Trim(sSoCR), "L")
-            sUserRC = Trim(sSaveFilesPathCS) & "\user.ltx"
-            sUserRC = Replace(Trim(sUserRC), "\\", "\")
-            FileLoadCS(Trim(sUserRC), "R")
+            sFSGamePath = Trim(lblFoundCS.Text) & "\fsgame.ltx"
+            sFSGamePath = Replace(Trim(sFSGamePath), "\\", "\")
+            FileLoadCS(Trim(sFSGamePath), "L")
+            sUserPath = Trim(sSaveFilesPathCS) & "\user.ltx"
+            sUserPath = Replace(Trim(sUserPath), "\\", "\")
+            FileLoadCS(Trim(sUserPath), "R")
         End If
 
     End Sub
