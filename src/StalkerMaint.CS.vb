@@ -139,7 +139,7 @@ Partial Public Class StalkerMaint
 
                 If Not IsNothing(sTemp) Then
                    
-                    sTemp = Replace(Trim(sTemp),Chr(9)," ",1,-1,CompareMethod.Text)
+                    sTemp = Replace(Trim(sTemp),vbTab," ",1,-1,CompareMethod.Text)
 
                     'clean out extra spaces.
                     sTemp =  Replace(Trim(sTemp),"     "," ",1,-1,CompareMethod.Text)
@@ -316,7 +316,7 @@ Partial Public Class StalkerMaint
         If e.KeyValue = Keys.Enter Then
             ' Enter becomes a Tab so focus leaves the box, and its LostFocus handler commits the
             ' edit; there is no other commit path.
-            System.Windows.Forms.SendKeys.Send ( Chr(9))
+            System.Windows.Forms.SendKeys.Send ( vbTab)
             e.Handled = True
         End If    
     End Sub
@@ -327,7 +327,7 @@ Partial Public Class StalkerMaint
 
         Private Sub tbInputRightCS_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tbInputRightCS.KeyUp
         If e.KeyValue = Keys.Enter Then
-            System.Windows.Forms.SendKeys.Send ( Chr(9) )
+            System.Windows.Forms.SendKeys.Send ( vbTab )
             e.Handled = True
         End If    
     End Sub

@@ -389,7 +389,7 @@ Partial Public Class StalkerMaint
             Do While line IsNot Nothing
                 If IsNothing(line) = False Then
                     'first replace tabs with spaces
-                    line = Replace(Trim(line), Chr(9), Chr(32), 1, -1, CompareMethod.Text) 'TAB , SPACE
+                    line = Replace(Trim(line), vbTab, Chr(32), 1, -1, CompareMethod.Text) 'TAB , SPACE
 
                     'Then remove double spaces
                     line = Replace(Trim(line), "     ", Chr(32), 1, -1, CompareMethod.Text)
@@ -576,7 +576,7 @@ Partial Public Class StalkerMaint
         If e.KeyValue = Keys.Enter Then
             ' Enter is turned into Tab so focus leaves the box, and its LostFocus handler applies
             ' the edit.
-            SendKeys.Send(Chr(9))
+            SendKeys.Send(vbTab)
             e.Handled = True
         End If
     End Sub
@@ -588,7 +588,7 @@ Partial Public Class StalkerMaint
 
     Private Sub tbInputRight_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbInputRight.KeyUp
         If e.KeyValue = Keys.Enter Then
-            SendKeys.Send(Chr(9))
+            SendKeys.Send(vbTab)
             e.Handled = True
         End If
     End Sub

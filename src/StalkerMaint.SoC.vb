@@ -173,7 +173,7 @@ Partial Public Class StalkerMaint
     Private Sub tbInputLeftSOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbInputLeftSOC.KeyUp
         If e.KeyValue = Keys.Enter Then
             ' Enter sends Tab to move focus away, which raises LostFocus and commits the edit.
-            SendKeys.Send(Chr(9))
+            SendKeys.Send(vbTab)
             e.Handled = True
         End If
     End Sub
@@ -186,7 +186,7 @@ Partial Public Class StalkerMaint
 
     Private Sub tbInputRightSOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbInputRightSOC.KeyUp
         If e.KeyValue = Keys.Enter Then
-            SendKeys.Send(Chr(9))
+            SendKeys.Send(vbTab)
             e.Handled = True
         End If
     End Sub
