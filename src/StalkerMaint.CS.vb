@@ -476,7 +476,7 @@ Partial Public Class StalkerMaint
         SaveFileDialog1.Title = "Save File Dialog"
         SaveFileDialog1.Filter = "Text files (*.ltx)|*.ltx|All files (*.*)|*.*"
 
-        ' This starts in sSaveFilesPathSOC, which nothing in this file assigns.
+        ' This starts in sSaveFilesPathSOC, which FileLoadSOC sets from the left-hand file.
         SaveFileDialog1.InitialDirectory = Trim(sSaveFilesPathSOC)    
         SaveFileDialog1.OverwritePrompt = True
 

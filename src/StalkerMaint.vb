@@ -128,31 +128,31 @@ Partial Public Class StalkerMaint
     ''' </summary>
     Dim sArray2 As String()
 
-    'oPnodefirst that points to top item in left window of leftside innertabs of tabCOP.
+    'Points to the first node of the left tree (fsgame.ltx) on tabCOP.
     Dim oPnodefirstleft As TreeNode
-    'oPnodefirst that points to top item in left window of rightside innertabs of tabCOP.
+    'Points to the first node of the right tree (user.ltx) on tabCOP.
     Dim oPnodefirstright As TreeNode
-    'oPnodefirst that points to Last item in left window of leftside innertabs of tabCOP.
+    'Points to the last node of the left tree (fsgame.ltx) on tabCOP.
     Dim oPnodelastleft As TreeNode
-    'oPnodefirst that points to Last item in left window of rightside innertabs of tabCOP.
+    'Points to the last node of the right tree (user.ltx) on tabCOP.
     Dim oPnodelastright As TreeNode
 
-    'oPnodefirst that points to top item in left window of leftside innertabs of tabCS.
+    'Points to the first node of the left tree (fsgame.ltx) on tabCS.
     Dim oPnodefirstleftcs As TreeNode
-    'oPnodefirst that points to top item in left window of rightside innertabs of tabCS.
+    'Points to the first node of the right tree (user.ltx) on tabCS.
     Dim oPnodefirstrightcs As TreeNode
-    'oPnodefirst that points to Last item in left window of leftside innertabs of tabCS.
+    'Points to the last node of the left tree (fsgame.ltx) on tabCS.
     Dim oPnodelastleftcs As TreeNode
-    'oPnodefirst that points to Last item in left window of rightside innertabs of tabCS.
+    'Points to the last node of the right tree (user.ltx) on tabCS.
     Dim oPnodelastrightcs As TreeNode
 
-    'oPnodefirst that points to top item in left window of leftside innertabs of tabSOC.
+    'Points to the first node of the left tree (fsgame.ltx) on tabSOC.
     Dim oPnodefirstleftsoc As TreeNode
-    'oPnodefirst that points to top item in left window of rightside innertabs of tabSOC.
+    'Points to the first node of the right tree (user.ltx) on tabSOC.
     Dim oPnodefirstrightsoc As TreeNode
-    'oPnodefirst that points to Last item in left window of leftside innertabs of tabSOC.
+    'Points to the last node of the left tree (fsgame.ltx) on tabSOC.
     Dim oPnodelastleftsoc As TreeNode
-    'oPnodefirst that points to Last item in left window of rightside innertabs of tabSOC.
+    'Points to the last node of the right tree (user.ltx) on tabSOC.
     Dim oPnodelastrightsoc As TreeNode
 
     Private Declare Function GetVersionAdv Lib "kernel32" Alias _
